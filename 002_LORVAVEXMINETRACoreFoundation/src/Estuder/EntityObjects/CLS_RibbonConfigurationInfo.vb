@@ -1,0 +1,31 @@
+Namespace Estuder.EntityObjects
+
+    Public Class CLS_RibbonConfigurationInfo
+
+        Public Property Id As Integer
+        Public Property ParentId As Integer
+        ''' <summary>
+        ''' The property is spelled Descripcion while its column constant is Description. It has no
+        ''' initializer, so it starts as Nothing.
+        ''' </summary>
+        Public Property Descripcion As String
+        Public Property MenuOptionId As Integer
+        Public Property Order As Integer
+        Public Property ItemType As Integer
+        Public Property ProgramCode As String
+
+        Public Class FieldName
+            Public Const Id As String = "Id"
+            Public Const ParentId As String = "ParentId"
+            Public Const Description As String = "Description"
+            Public Const MenuOptionId As String = "MenuOptionId"
+            ''' <summary>
+            ''' ORDER is a reserved word in SQL, so SQL built with this column name needs quoting.
+            ''' </summary>
+            Public Const Order As String = "Order"
+            Public Const ItemType As String = "ItemType"
+            Public Const ProgramCode As String = "ProgramCode"
+        End Class
+
+    End Class
+End Namespace
