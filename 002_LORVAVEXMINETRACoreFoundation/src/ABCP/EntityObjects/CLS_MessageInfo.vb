@@ -49,6 +49,8 @@ Namespace ABCP.EntityObjects
         Public Enum eMessageType
             Message
             Flag
+            HTMLMail
+            Notification
         End Enum
 
         ''' <summary>

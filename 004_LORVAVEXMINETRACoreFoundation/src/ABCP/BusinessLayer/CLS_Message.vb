@@ -100,6 +100,7 @@ Namespace ABCP.BusinessLayer
                     If CLS_Email.IsValidEmailAddress(DestinationInfo.Email) AndAlso DestinationInfo.UseMail Then
                         ' SmtpLogin is also used as the sender address.
                         CLS_Email.SendNotificationEmail(EstuderConfigurationInfo.SmtpServer, EstuderConfigurationInfo.SmtpPort, EstuderConfigurationInfo.SmtpLogin, EstuderConfigurationInfo.SmtpPass, EstuderConfigurationInfo.SmtpSSL, EstuderConfigurationInfo.SmtpLogin, DestinationInfo.Email, FlagInfo.ScheduleCode, FlagInfo.Asunto, FlagInfo.Message, FlagInfo.InitialDate, FlagInfo.FinalDate, FlagInfo.Ubicacion)
+                        Return True
                     End If
                 End If
             End If
@@ -110,6 +111,7 @@ Namespace ABCP.BusinessLayer
                 ' CInt throws for a non-numeric port. That error, like any send error, is rethrown
                 ' keeping only its message.
                 CLS_Email.SendEmailMessage(SmtpServer, CInt(SmtpPort), SmtpLogin, SmtpPass, StrFrom, DisplayNameFrom, StrTo, StrSubject, StrMessage, HighPriority, UseHTML, AttachFileList, EnableSSL)
+                Return True
             Catch ex As Exception
                 Throw New Exception(ex.Message)
             End Try
