@@ -18,6 +18,126 @@
 -- eBOOK books: book records, templates, projects, relational block ids
 -- =====================================================================
 
+-- Books (eBOOK.DataLayer.CLS_Conf_Bloq): columns named as CLS_BookInfo's properties.
+-- Each book's data lives in its header and detail tables (HeaderTableName / DetailTableName, or
+-- BookData_Enc_{Id} / BookData_Det_{Id}), which eBOOK.DataLayer.CLS_MAESTRA creates from the template.
+CREATE TABLE Conf_Bloq (
+    Id int IDENTITY(1,1) PRIMARY KEY,
+    Name nvarchar(100) NOT NULL,
+    Description nvarchar(255) NULL,
+    TemplateId int NOT NULL DEFAULT 0,
+    CreateDate datetime NOT NULL,
+    CloseDate datetime NOT NULL,
+    InitialFolio int NOT NULL DEFAULT 1,
+    ActualFolio int NOT NULL DEFAULT 1,
+    Status int NOT NULL DEFAULT 0,             -- CLS_BookInfo.eStatus: 0 Active, 1 Inactive
+    LastUser nvarchar(50) NULL,
+    LastModification datetime NOT NULL,
+    Report1 nvarchar(100) NULL,
+    Position int NOT NULL DEFAULT 0,
+    isMonthlyBook bit NOT NULL DEFAULT 0,
+    Report2 nvarchar(100) NULL,
+    OptionalProcess nvarchar(255) NULL,
+    OptionalParameters nvarchar(255) NULL,
+    MandatoryProcess nvarchar(255) NULL,
+    MandatoryParameters nvarchar(255) NULL,
+    IsVirtualBook bit NOT NULL DEFAULT 0,
+    IsWorkSpace bit NOT NULL DEFAULT 0,
+    IsInternalBook bit NOT NULL DEFAULT 0,
+    IsExcelBook bit NOT NULL DEFAULT 0,
+    PartialName1 nvarchar(100) NULL,
+    PartialName2 nvarchar(100) NULL,
+    PartialName3 nvarchar(100) NULL,
+    PartialName4 nvarchar(100) NULL,
+    PartialName5 nvarchar(100) NULL,
+    TaskList1 int NOT NULL DEFAULT 0,
+    TaskList2 int NOT NULL DEFAULT 0,
+    Folder nvarchar(255) NULL,
+    HeaderTableName nvarchar(128) NULL,
+    DetailTableName nvarchar(128) NULL,
+    IsForModule bit NOT NULL DEFAULT 0,
+    ModuleName nvarchar(100) NULL,
+    IdObjetoObligatorio int NOT NULL DEFAULT 0,
+    projectId int NOT NULL DEFAULT 0,          -- not 0: the book is held in that project's database
+    sobrenombre nvarchar(100) NULL
+);
+
+-- Templates (eBOOK.DataLayer.CLS_TemplateDAL), one per Description, and their fields.
+CREATE TABLE Templates (
+    Id int IDENTITY(1,1) PRIMARY KEY,
+    Description nvarchar(255) NOT NULL,
+    Version nvarchar(50) NOT NULL
+);
+
+CREATE TABLE TemplateFields (
+    Id int IDENTITY(1,1) PRIMARY KEY,
+    TemplateId int NOT NULL REFERENCES Templates (Id),
+    FieldName nvarchar(128) NOT NULL,
+    Description nvarchar(255) NOT NULL,
+    FieldType nvarchar(100) NOT NULL,
+    SectionType nchar(1) NOT NULL,             -- E: header table, D: detail table
+    Length int NOT NULL,
+    IsMandatory bit NOT NULL,
+    TabIndex int NOT NULL,
+    Coord_X int NOT NULL,
+    Coord_Y int NOT NULL,
+    Width int NOT NULL
+);
+
+-- Projects (CORP.DataLayer.CLS_Projects_DAL): columns from CLS_ProjectInfo.FieldName.
+CREATE TABLE Projects (
+    CVE_ENC int IDENTITY(1,1) PRIMARY KEY,
+    FHA_ALTA datetime NOT NULL DEFAULT GETDATE(),
+    PROJECTKEY nvarchar(100) NOT NULL DEFAULT '',
+    PROJECTCODE nvarchar(50) NOT NULL DEFAULT '',
+    PROJECTNAME nvarchar(100) NOT NULL DEFAULT '',
+    EBOOKSERVER nvarchar(100) NOT NULL DEFAULT '',
+    EBOOKDATABASE nvarchar(100) NOT NULL DEFAULT '',
+    EBOOKUSER nvarchar(100) NOT NULL DEFAULT '',
+    EBOOKPASSWORD nvarchar(100) NOT NULL DEFAULT '',
+    CONFIGSERVER nvarchar(100) NOT NULL DEFAULT '',
+    CONFIGDATABASE nvarchar(100) NOT NULL DEFAULT '',
+    CONFIGUSER nvarchar(100) NOT NULL DEFAULT '',
+    CONFIGPASSWORD nvarchar(100) NOT NULL DEFAULT '',
+    PASSWORDSERVER nvarchar(100) NOT NULL DEFAULT '',
+    PASSWORDDATABASE nvarchar(100) NOT NULL DEFAULT '',
+    PASSWORDUSER nvarchar(100) NOT NULL DEFAULT '',
+    PASSWORDPASSWORD nvarchar(100) NOT NULL DEFAULT '',
+    MINETRASERVER nvarchar(100) NOT NULL DEFAULT '',
+    MINETRADATABASE nvarchar(100) NOT NULL DEFAULT '',
+    MINETRAUSER nvarchar(100) NOT NULL DEFAULT '',
+    MINETRAPASSWORD nvarchar(100) NOT NULL DEFAULT '',
+    LICENSEOBJECTID nvarchar(100) NOT NULL DEFAULT '',
+    LICENSESERIAL nvarchar(100) NOT NULL DEFAULT '',
+    CONSECUTIVO int NOT NULL DEFAULT 0,
+    EXE_VERSION nvarchar(50) NOT NULL DEFAULT ''
+);
+
+-- Relational block ids (eBook.CLS_IDRELACIONAL): one row per block and document, with the header
+-- key of the related block once it is known.
+CREATE TABLE KRDOC_BLOQ_REL (
+    ID_REL int IDENTITY(1,1) PRIMARY KEY,
+    CVE_BLOQ int NOT NULL,
+    NUM_DOC int NOT NULL,
+    CVE_ENC int NULL
+);
+GO
+
+CREATE PROCEDURE SP_CREAR_ID_RELACIONAL
+    @CVE_KRDOC_BLOQ_REL int,
+    @NUM_DOCUMENTO int
+AS
+    INSERT INTO KRDOC_BLOQ_REL (CVE_BLOQ, NUM_DOC) VALUES (@CVE_KRDOC_BLOQ_REL, @NUM_DOCUMENTO);
+GO
+
+CREATE PROCEDURE SP_ACTUALIZAR_CVE_ENC_BLOQUE_REL
+    @CVE_BLOQUE int,
+    @NUM_DOCUMENTO int,
+    @CVE_ENCABEZADO int
+AS
+    UPDATE KRDOC_BLOQ_REL SET CVE_ENC = @CVE_ENCABEZADO WHERE CVE_BLOQ = @CVE_BLOQUE AND NUM_DOC = @NUM_DOCUMENTO;
+GO
+
 
 
 -- =====================================================================
