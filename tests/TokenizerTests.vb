@@ -13,4 +13,15 @@ Public Class TokenizerTests
         Assert.Equal(String.Empty, t.NextToken())
     End Sub
 
+    <Fact>
+    Public Sub SetSourcePutsDefaultDelimiterBack()
+        Dim t As New StringTokenizer()
+        t.SetSource("a;b")
+        t.SetDelimiter(";")
+        t.SetSource("a;b")
+        Dim fresh As New StringTokenizer()
+        fresh.SetSource("a;b")
+        Assert.Equal(fresh.NextToken(), t.NextToken())
+    End Sub
+
 End Class
