@@ -29,5 +29,15 @@ Namespace My
                 Return CType(Me("PrivoRia_v5_1_0_35_DbMinetraWS_Service"),String)
             End Get
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.WebServiceUrl),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://services.example/MinetraLicenseService/Service.asmx")>  _
+        Public ReadOnly Property MinetraLicenseService_Service() As String
+            Get
+                Return CType(Me("MinetraLicenseService_Service"),String)
+            End Get
+        End Property
     End Class
 End Namespace
