@@ -3,7 +3,7 @@ Public Module Program
 
     Public Function Main(ByVal args As String()) As Integer
         If args.Length <> 2 Then
-            Console.Error.WriteLine("usage: Servers.exe <guardata> <port>")
+            Console.Error.WriteLine("usage: Servers.exe <guardata|licence> <port>")
             Return 2
         End If
         Dim port As Integer = Integer.Parse(args(1))
@@ -11,6 +11,8 @@ Public Module Program
         Select Case args(0).ToLowerInvariant()
             Case "guardata"
                 host = GuardataServer.Start(port)
+            Case "licence"
+                host = LicenseService.Start(port)
             Case Else
                 Console.Error.WriteLine("unknown service: " & args(0))
                 Return 2
