@@ -12,6 +12,7 @@ Namespace ABCP.EntityObjects
         ''' <summary>
         ''' Active = 0, so a new link defaults to Active.
         ''' </summary>
+        <System.Xml.Serialization.XmlType("Estados")>
         Public Enum eStatus
             Active
             Inactive
