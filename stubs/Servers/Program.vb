@@ -3,7 +3,7 @@ Public Module Program
 
     Public Function Main(ByVal args As String()) As Integer
         If args.Length <> 2 Then
-            Console.Error.WriteLine("usage: Servers.exe <guardata|licence> <port>")
+            Console.Error.WriteLine("usage: Servers.exe <guardata|licence|dbminetraws|minetraconfig> <port>")
             Return 2
         End If
         Dim port As Integer = Integer.Parse(args(1))
@@ -13,6 +13,10 @@ Public Module Program
                 host = GuardataServer.Start(port)
             Case "licence"
                 host = LicenseService.Start(port)
+            Case "dbminetraws"
+                host = DbMinetraWSService.Start(port)
+            Case "minetraconfig"
+                host = MinetraConfigService.Start(port)
             Case Else
                 Console.Error.WriteLine("unknown service: " & args(0))
                 Return 2
