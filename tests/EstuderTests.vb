@@ -13,17 +13,16 @@ Public Class EstuderTests
         Assert.Equal(-1, Product.Save())
     End Sub
 
+    ' Under Mono a SOAP proxy hands the process's configuration over to System.Web, which would hide
+    ' the test config's WCF endpoints from the other tests: the report runs in its own AppDomain.
     <Fact>
     Public Sub LicenceServerRefusesInstalledVersion()
-        ' Mono's settings provider does not read this assembly's config under the test host: the URL
-        ' setting the SOAP client reads is set in memory instead.
-        Dim Settings As Configuration.ApplicationSettingsBase = GetType(CLS_LicenseServiceProxy).Assembly.GetType("LORVAVEX.MINETRA.CoreFoundation.My.MySettings").GetProperty("Default").GetValue(Nothing)
-        Settings("MinetraLicenseService_Service") = "http://127.0.0.1:18734/MinetraLicenseService/Service.asmx"
-        Dim Host = StubServers.LicenseService.Start(18734)
+        Dim Domain = AppDomain.CreateDomain("Licence", Nothing, AppDomain.CurrentDomain.SetupInformation)
         Try
-            Assert.False(New CLS_LicenseServiceProxy().UpdateProjectVersion("P01", "5.2.3.0"))
+            Dim Job = CType(Domain.CreateInstanceAndUnwrap(GetType(LicenceJob).Assembly.FullName, GetType(LicenceJob).FullName), LicenceJob)
+            Assert.False(Job.Run())
         Finally
-            Host.Close()
+            AppDomain.Unload(Domain)
         End Try
     End Sub
 
@@ -32,5 +31,24 @@ Public Class EstuderTests
         Dim Menu As New CLS_MENU_FILE(Unreachable)
         Assert.StartsWith("Exception to get Option Menu(", Assert.Throws(Of Exception)(Function() Menu.GetMenuOption(1)).Message)
     End Sub
+
+End Class
+
+' CLS_LicenseServiceProxy.UpdateProjectVersion against the refusing licence stand-in.
+Public Class LicenceJob
+    Inherits MarshalByRefObject
+
+    Public Function Run() As Boolean
+        ' Mono's settings provider does not read this assembly's config under the test host: the URL
+        ' setting the SOAP client reads is set in memory instead.
+        Dim Settings As Configuration.ApplicationSettingsBase = GetType(CLS_LicenseServiceProxy).Assembly.GetType("LORVAVEX.MINETRA.CoreFoundation.My.MySettings").GetProperty("Default").GetValue(Nothing)
+        Settings("MinetraLicenseService_Service") = "http://127.0.0.1:18734/MinetraLicenseService/Service.asmx"
+        Dim Host = StubServers.LicenseService.Start(18734)
+        Try
+            Return New CLS_LicenseServiceProxy().UpdateProjectVersion("P01", "5.2.3.0")
+        Finally
+            Host.Close()
+        End Try
+    End Function
 
 End Class
