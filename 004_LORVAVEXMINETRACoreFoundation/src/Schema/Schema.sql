@@ -331,3 +331,53 @@ CREATE TABLE FileFieldAttachment (
 -- eBOOK virtual books, integrator, screen layouts
 -- =====================================================================
 
+-- Source of a virtual book, one row per key column (CLS_Conf_TransfVirtual). UseFile = 1: the source
+-- is the file FileName (its worksheet WorkSheet, or else its Access table UTable); otherwise the table
+-- UServidor.UDatabase.UTableSchema.UTable. UStoredProcedure: the copy procedure VirtualBook_{book id}
+-- that CLS_BookVirtual.GenerateStoredProcedure writes.
+CREATE TABLE Conf_TransfVirtual (
+    UCve_bloq        int            NOT NULL,
+    UKeyCol          nvarchar(128)  NOT NULL,
+    UServidor        nvarchar(255)  NULL,
+    UUsuario         nvarchar(128)  NULL,
+    UPassword        nvarchar(128)  NULL,
+    UDatabase        nvarchar(128)  NULL,
+    UTableSchema     nvarchar(128)  NULL,
+    UTable           nvarchar(255)  NULL,
+    UseFile          int            NOT NULL DEFAULT 0,
+    FileName         nvarchar(500)  NULL,
+    WorkSheet        nvarchar(255)  NULL,
+    UStoredProcedure nvarchar(128)  NULL,
+    PRIMARY KEY (UCve_bloq, UKeyCol)
+);
+
+-- Columns of a virtual book, one row per mapped column (CLS_FileVirtualConf): source column Org_Col
+-- fills book column Nom_Col. Inc_Col, Key_Col: 'T' or 'F'. Tip_Col: CLA, FEC, NUM, TXT.
+CREATE TABLE FileVirtualConf (
+    Cve_Bloq     int            NOT NULL,
+    Nom_Col      nvarchar(128)  NOT NULL,
+    Des_Bloq     nvarchar(255)  NULL,
+    Hoja_Trabajo nvarchar(255)  NULL,
+    Id_Doc       int            NULL,
+    Inc_Col      char(1)        NULL,
+    Key_Col      char(1)        NULL,
+    Org_Col      nvarchar(128)  NULL,
+    Tip_Col      char(3)        NULL,
+    Ult_Archivo  nvarchar(500)  NULL,
+    Ult_Import   datetime2      NULL,
+    PRIMARY KEY (Cve_Bloq, Nom_Col)
+);
+
+-- Screen layouts, header table of the internal book eControlLayout (CLS_eControlLayout_Info): the
+-- project default (IsDefault = 1) or a user's own layout (UserId) per form, layout name and extra key.
+CREATE TABLE eControlLayout (
+    NUM_DOC    int            IDENTITY(1,1) PRIMARY KEY,
+    FormName   nvarchar(255)  NOT NULL,
+    LayoutName nvarchar(255)  NOT NULL,
+    ExtraKey   nvarchar(255)  NOT NULL DEFAULT '',
+    LayoutXml  nvarchar(max)  NULL,
+    IsDefault  bit            NOT NULL DEFAULT 0,
+    UserId     nvarchar(128)  NULL,
+    fha_cambio datetime       NOT NULL DEFAULT GETDATE()
+);
+
