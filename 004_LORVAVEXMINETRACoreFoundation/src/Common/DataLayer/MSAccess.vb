@@ -13,13 +13,6 @@ Namespace Common.DataLayer.DataAccess
         End Function
 
         ''' <summary>
-        ''' A table name as a bracketed identifier: "a]b" gives "[a]]b]".
-        ''' </summary>
-        Friend Shared Function QuoteName(ByVal Name As String) As String
-            Return "[" & Name.Replace("]", "]]") & "]"
-        End Function
-
-        ''' <summary>
         ''' True when the file opens with the password; False when the provider refuses it.
         ''' </summary>
         Public Shared Function TestConnection(ByVal MdbFile As String, ByVal Password As String) As Boolean
@@ -53,8 +46,8 @@ Namespace Common.DataLayer.DataAccess
             Using Conn As New OleDb.OleDbConnection(ConnectionString(MdbFile, Password))
                 Conn.Open()
                 ProgressValue = 0
-                ProgressMaximum = Math.Min(CInt(PROCNASA.DataAccess.OledbHelper.ExecutaScalar_(Conn, "SELECT COUNT(*) FROM " & QuoteName(TableName))), 100)
-                Using Cmd As New OleDb.OleDbCommand("SELECT TOP 100 * FROM " & QuoteName(TableName), Conn), Reader = Cmd.ExecuteReader()
+                ProgressMaximum = Math.Min(CInt(PROCNASA.DataAccess.OledbHelper.ExecutaScalar_(Conn, "SELECT COUNT(*) FROM " & CLS_SqlData.QuoteName(TableName))), 100)
+                Using Cmd As New OleDb.OleDbCommand("SELECT TOP 100 * FROM " & CLS_SqlData.QuoteName(TableName), Conn), Reader = Cmd.ExecuteReader()
                     For i As Integer = 0 To Reader.FieldCount - 1
                         Table.Columns.Add(Reader.GetName(i), Reader.GetFieldType(i))
                     Next

@@ -155,10 +155,10 @@ END",
                 Dim Builder As New OleDb.OleDbConnectionStringBuilder With {.Provider = MSAccess.Provider, .DataSource = Source.FileName}
                 Builder("Extended Properties") = "Excel 12.0;HDR=YES"
                 FileConnection = Builder.ConnectionString
-                FileQuery = "SELECT * FROM " & MSAccess.QuoteName(Source.WorkSheet.TrimEnd("$"c) & "$")
+                FileQuery = "SELECT * FROM " & CLS_SqlData.QuoteName(Source.WorkSheet.TrimEnd("$"c) & "$")
             Else
                 FileConnection = MSAccess.ConnectionString(Source.FileName, Source.UPassword)
-                FileQuery = "SELECT * FROM " & MSAccess.QuoteName(Source.UTable)
+                FileQuery = "SELECT * FROM " & CLS_SqlData.QuoteName(Source.UTable)
             End If
             Dim FileRows As New DataTable
             Using Adapter As New OleDb.OleDbDataAdapter(FileQuery, FileConnection)

@@ -11,7 +11,7 @@ Namespace eBOOK.DataLayer
         Public Shared Function QueryDBF(ByVal TableName As String, ByVal Path As String) As DataTable
             Dim Builder As New OleDb.OleDbConnectionStringBuilder With {.Provider = Common.DataLayer.DataAccess.MSAccess.Provider, .DataSource = Path}
             Builder("Extended Properties") = "dBASE IV"
-            Return PROCNASA.DataAccess.OledbHelper.ExecutaDatatable_(Builder.ConnectionString, "SELECT * FROM " & Common.DataLayer.DataAccess.MSAccess.QuoteName(TableName))
+            Return PROCNASA.DataAccess.OledbHelper.ExecutaDatatable_(Builder.ConnectionString, "SELECT * FROM " & CLS_SqlData.QuoteName(TableName))
         End Function
 
     End Class
