@@ -85,7 +85,9 @@ Namespace eBOOK.DataLayer
             Dim Fields = Copied(FieldConfigurations)
             If KeyCols.Length = 0 OrElse Fields.Count = 0 Then Return -1
             Dim Source = KeyCols(0)
-            Dim SourceTable = String.Format("{0}.{1}.{2}", CLS_SqlData.QuoteName(Source.UDatabase), CLS_SqlData.QuoteName(If(Source.UTableSchema = String.Empty, "dbo", Source.UTableSchema)), CLS_SqlData.QuoteName(Source.UTable))
+            Dim SourceTable = String.Format("{0}.{1}", CLS_SqlData.QuoteName(If(Source.UTableSchema = String.Empty, "dbo", Source.UTableSchema)), CLS_SqlData.QuoteName(Source.UTable))
+            ' No database named: the table is in the book's own database.
+            If Source.UDatabase <> String.Empty Then SourceTable = CLS_SqlData.QuoteName(Source.UDatabase) & "." & SourceTable
             If Source.UServidor <> String.Empty Then
                 Dim Login = If(Source.UUsuario = String.Empty, "Integrated Security=SSPI", String.Format("User ID={0};Password={1}", Source.UUsuario, Source.UPassword))
                 SourceTable = String.Format("OPENDATASOURCE('SQLNCLI', '{0}').{1}", String.Format("Data Source={0};{1}", Source.UServidor, Login).Replace("'", "''"), SourceTable)

@@ -27,22 +27,22 @@ Public Class CLS_FileAttach
     ''' </summary>
     Public Function GetFileAttach(ProgramSec As String, IdSec As Integer, IncludeFileData As Boolean, LastRecord As Boolean) As EntityObjects.CLS_FileAttachInfo
         Dim sql As String = "SELECT TOP 1 " & SelectList(IncludeFileData) & " FROM FileAttach WHERE ProgramSec = @ProgramSec AND IdSec = @IdSec ORDER BY Id" & If(LastRecord, " DESC", "")
-        Dim list = Query(sql, IncludeFileData, New SqlParameter("@ProgramSec", ProgramSec), New SqlParameter("@IdSec", IdSec))
+        Dim list = Query(sql, IncludeFileData, CLS_SqlData.Param("@ProgramSec", ProgramSec), CLS_SqlData.Param("@IdSec", IdSec))
         Return list.FirstOrDefault()
     End Function
 
     Public Function GetFileAttach(Id As Integer, IncludeFileData As Boolean) As EntityObjects.CLS_FileAttachInfo
-        Dim list = Query("SELECT " & SelectList(IncludeFileData) & " FROM FileAttach WHERE Id = @Id", IncludeFileData, New SqlParameter("@Id", Id))
+        Dim list = Query("SELECT " & SelectList(IncludeFileData) & " FROM FileAttach WHERE Id = @Id", IncludeFileData, CLS_SqlData.Param("@Id", Id))
         Return list.FirstOrDefault()
     End Function
 
     Public Function GetFileData(Id As Integer) As Byte()
-        Return ScalarBytes("SELECT FileData FROM FileAttach WHERE Id = @Id", New SqlParameter("@Id", Id))
+        Return ScalarBytes("SELECT FileData FROM FileAttach WHERE Id = @Id", CLS_SqlData.Param("@Id", Id))
     End Function
 
     Public Function GetFileData(ProgramSec As String, IdSec As Integer, LastRecord As Boolean) As Byte()
         Return ScalarBytes("SELECT TOP 1 FileData FROM FileAttach WHERE ProgramSec = @ProgramSec AND IdSec = @IdSec ORDER BY Id" & If(LastRecord, " DESC", ""),
-                           New SqlParameter("@ProgramSec", ProgramSec), New SqlParameter("@IdSec", IdSec))
+                           CLS_SqlData.Param("@ProgramSec", ProgramSec), CLS_SqlData.Param("@IdSec", IdSec))
     End Function
 
     ''' <summary>
@@ -61,12 +61,12 @@ Public Class CLS_FileAttach
         Dim sql As String = "UPDATE FileAttach SET FileName = @FileName, FileData = @FileData, FileSize = @FileSize, AttachDate = @AttachDate, " &
                             "ContentType = @ContentType, ProgramSec = @ProgramSec, IdSec = @IdSec WHERE Id = @Id"
         Dim parameters = InfoParameters(Info).ToList()
-        parameters.Add(New SqlParameter("@Id", Info.Id))
+        parameters.Add(CLS_SqlData.Param("@Id", Info.Id))
         Return CInt(Execute(sql, False, parameters.ToArray()))
     End Function
 
     Public Sub Delete(Id As Integer)
-        Execute("DELETE FROM FileAttach WHERE Id = @Id", False, New SqlParameter("@Id", Id))
+        Execute("DELETE FROM FileAttach WHERE Id = @Id", False, CLS_SqlData.Param("@Id", Id))
     End Sub
 
     ''' <summary>
@@ -89,11 +89,11 @@ Public Class CLS_FileAttach
     Public Function FindBy(FileAttach As EntityObjects.CLS_FileAttachInfo, IncludeFile As Boolean) As List(Of EntityObjects.CLS_FileAttachInfo)
         Dim where As New List(Of String)
         Dim parameters As New List(Of SqlParameter)
-        If FileAttach.Id > 0 Then where.Add("Id = @Id") : parameters.Add(New SqlParameter("@Id", FileAttach.Id))
-        If Not String.IsNullOrEmpty(FileAttach.FileName) Then where.Add("FileName = @FileName") : parameters.Add(New SqlParameter("@FileName", FileAttach.FileName))
-        If Not String.IsNullOrEmpty(FileAttach.ContentType) Then where.Add("ContentType = @ContentType") : parameters.Add(New SqlParameter("@ContentType", FileAttach.ContentType))
-        If Not String.IsNullOrEmpty(FileAttach.ProgramSec) Then where.Add("ProgramSec = @ProgramSec") : parameters.Add(New SqlParameter("@ProgramSec", FileAttach.ProgramSec))
-        If FileAttach.IdSec > 0 Then where.Add("IdSec = @IdSec") : parameters.Add(New SqlParameter("@IdSec", FileAttach.IdSec))
+        If FileAttach.Id > 0 Then where.Add("Id = @Id") : parameters.Add(CLS_SqlData.Param("@Id", FileAttach.Id))
+        If Not String.IsNullOrEmpty(FileAttach.FileName) Then where.Add("FileName = @FileName") : parameters.Add(CLS_SqlData.Param("@FileName", FileAttach.FileName))
+        If Not String.IsNullOrEmpty(FileAttach.ContentType) Then where.Add("ContentType = @ContentType") : parameters.Add(CLS_SqlData.Param("@ContentType", FileAttach.ContentType))
+        If Not String.IsNullOrEmpty(FileAttach.ProgramSec) Then where.Add("ProgramSec = @ProgramSec") : parameters.Add(CLS_SqlData.Param("@ProgramSec", FileAttach.ProgramSec))
+        If FileAttach.IdSec > 0 Then where.Add("IdSec = @IdSec") : parameters.Add(CLS_SqlData.Param("@IdSec", FileAttach.IdSec))
         Dim sql As String = "SELECT " & SelectList(IncludeFile) & " FROM FileAttach" &
                             If(where.Count > 0, " WHERE " & String.Join(" AND ", where), "") & " ORDER BY Id"
         Return Query(sql, IncludeFile, parameters.ToArray())
@@ -108,7 +108,7 @@ Public Class CLS_FileAttach
     ''' </summary>
     Public Function UpdatedbEf_TempCrystal(idEf_TemCrystal As Integer, filedata() As Byte) As Integer
         Return CInt(Execute("UPDATE dbEf_TempCrystal SET FileData = @FileData WHERE idEf_TemCrystal = @idEf_TemCrystal", False,
-                            BytesParameter(filedata), New SqlParameter("@idEf_TemCrystal", idEf_TemCrystal)))
+                            BytesParameter(filedata), CLS_SqlData.Param("@idEf_TemCrystal", idEf_TemCrystal)))
     End Function
 
     Private Shared Function SelectList(IncludeFileData As Boolean) As String
@@ -120,27 +120,21 @@ Public Class CLS_FileAttach
     End Function
 
     Private Shared Function InfoParameters(Info As EntityObjects.CLS_FileAttachInfo) As SqlParameter()
-        Return {New SqlParameter("@FileName", Info.FileName),
+        Return {CLS_SqlData.Param("@FileName", Info.FileName),
                 BytesParameter(Info.FileData),
-                New SqlParameter("@FileSize", Info.FileSize),
+                CLS_SqlData.Param("@FileSize", Info.FileSize),
                 New SqlParameter("@AttachDate", SqlDbType.DateTime) With {.Value = Info.AttachDate},
-                New SqlParameter("@ContentType", Info.ContentType),
-                New SqlParameter("@ProgramSec", Info.ProgramSec),
-                New SqlParameter("@IdSec", Info.IdSec)}
+                CLS_SqlData.Param("@ContentType", Info.ContentType),
+                CLS_SqlData.Param("@ProgramSec", Info.ProgramSec),
+                CLS_SqlData.Param("@IdSec", Info.IdSec)}
     End Function
 
     ''' <summary>
     ''' Scalar gives the first column of the first row, otherwise the rows changed.
     ''' </summary>
     Private Function Execute(Sql As String, Scalar As Boolean, ParamArray Parameters As SqlParameter()) As Object
-        Using cn As New SqlConnection(ConnectionString)
-            Using cmd As New SqlCommand(Sql, cn)
-                cmd.Parameters.AddRange(Parameters)
-                cn.Open()
-                If Scalar Then Return cmd.ExecuteScalar()
-                Return cmd.ExecuteNonQuery()
-            End Using
-        End Using
+        If Scalar Then Return CLS_SqlData.ExecuteScalar(ConnectionString, Sql, Parameters)
+        Return CLS_SqlData.ExecuteNonQuery(ConnectionString, Sql, Parameters)
     End Function
 
     Private Function ScalarBytes(Sql As String, ParamArray Parameters As SqlParameter()) As Byte()

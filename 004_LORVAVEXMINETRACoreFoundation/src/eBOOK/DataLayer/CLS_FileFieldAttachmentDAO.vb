@@ -56,24 +56,24 @@ Public Class CLS_FileFieldAttachmentDAO
     End Function
 
     Public Function Delete(Id As Integer) As Integer
-        Return CInt(Execute("DELETE FROM FileFieldAttachment WHERE Id = @Id", False, New SqlParameter("@Id", Id)))
+        Return CInt(Execute("DELETE FROM FileFieldAttachment WHERE Id = @Id", False, CLS_SqlData.Param("@Id", Id)))
     End Function
 
     Private Shared Function KeyParameters(BookId As Integer, SectionType As String, RowId As Integer, FieldName As String) As SqlParameter()
-        Return {New SqlParameter("@BookId", BookId),
-                New SqlParameter("@SectionType", SectionType),
-                New SqlParameter("@RowId", RowId),
-                New SqlParameter("@FieldName", FieldName)}
+        Return {CLS_SqlData.Param("@BookId", BookId),
+                CLS_SqlData.Param("@SectionType", SectionType),
+                CLS_SqlData.Param("@RowId", RowId),
+                CLS_SqlData.Param("@FieldName", FieldName)}
     End Function
 
     Private Shared Function InfoParameters(Info As EntityObjects.CLS_FileFieldAttachInfo) As SqlParameter()
         Dim parameters = KeyParameters(Info.BookId, Info.SectionType, Info.RowId, Info.FieldName).ToList()
-        parameters.Add(New SqlParameter("@FileName", Info.FileName))
+        parameters.Add(CLS_SqlData.Param("@FileName", Info.FileName))
         parameters.Add(New SqlParameter("@FileData", SqlDbType.VarBinary, -1) With {.Value = If(CObj(Info.FileData), DBNull.Value)})
         parameters.Add(New SqlParameter("@FileSize", SqlDbType.Float) With {.Value = Info.FileSize})
-        parameters.Add(New SqlParameter("@ContentType", Info.ContentType))
+        parameters.Add(CLS_SqlData.Param("@ContentType", Info.ContentType))
         parameters.Add(New SqlParameter("@UploadDate", SqlDbType.DateTime) With {.Value = Info.UploadDate})
-        parameters.Add(New SqlParameter("@UserInitials", Info.UserInitials))
+        parameters.Add(CLS_SqlData.Param("@UserInitials", Info.UserInitials))
         Return parameters.ToArray()
     End Function
 
@@ -81,14 +81,8 @@ Public Class CLS_FileFieldAttachmentDAO
     ''' Scalar gives the first column of the first row, otherwise the rows changed.
     ''' </summary>
     Private Function Execute(Sql As String, Scalar As Boolean, ParamArray Parameters As SqlParameter()) As Object
-        Using cn As New SqlConnection(ConnectionString)
-            Using cmd As New SqlCommand(Sql, cn)
-                cmd.Parameters.AddRange(Parameters)
-                cn.Open()
-                If Scalar Then Return cmd.ExecuteScalar()
-                Return cmd.ExecuteNonQuery()
-            End Using
-        End Using
+        If Scalar Then Return CLS_SqlData.ExecuteScalar(ConnectionString, Sql, Parameters)
+        Return CLS_SqlData.ExecuteNonQuery(ConnectionString, Sql, Parameters)
     End Function
 
 End Class
