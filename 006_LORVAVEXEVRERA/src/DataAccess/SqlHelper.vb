@@ -1,5 +1,3 @@
-Imports System.Data.SqlClient
-
 Namespace DataAccess
 ''' <summary>
 ''' Runs one statement on the caller's connection and transaction; the caller opens, commits and
