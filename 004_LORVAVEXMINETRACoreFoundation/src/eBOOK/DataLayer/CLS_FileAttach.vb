@@ -51,7 +51,7 @@ Public Class CLS_FileAttach
     Public Function Insert(Info As EntityObjects.CLS_FileAttachInfo) As Integer
         Dim sql As String = "INSERT INTO FileAttach (FileName, FileData, FileSize, AttachDate, ContentType, ProgramSec, IdSec) " &
                             "VALUES (@FileName, @FileData, @FileSize, @AttachDate, @ContentType, @ProgramSec, @IdSec); SELECT CAST(SCOPE_IDENTITY() AS INT)"
-        Return CInt(Execute(sql, True, InfoParameters(Info)))
+        Return CInt(CLS_SqlData.ExecuteScalar(ConnectionString, sql, InfoParameters(Info)))
     End Function
 
     ''' <summary>
@@ -62,11 +62,11 @@ Public Class CLS_FileAttach
                             "ContentType = @ContentType, ProgramSec = @ProgramSec, IdSec = @IdSec WHERE Id = @Id"
         Dim parameters = InfoParameters(Info).ToList()
         parameters.Add(CLS_SqlData.Param("@Id", Info.Id))
-        Return CInt(Execute(sql, False, parameters.ToArray()))
+        Return CInt(CLS_SqlData.ExecuteNonQuery(ConnectionString, sql, parameters.ToArray()))
     End Function
 
     Public Sub Delete(Id As Integer)
-        Execute("DELETE FROM FileAttach WHERE Id = @Id", False, CLS_SqlData.Param("@Id", Id))
+        CLS_SqlData.ExecuteNonQuery(ConnectionString, "DELETE FROM FileAttach WHERE Id = @Id", CLS_SqlData.Param("@Id", Id))
     End Sub
 
     ''' <summary>
@@ -107,7 +107,7 @@ Public Class CLS_FileAttach
     ''' Replaces the bytes of one Crystal template; returns the rows changed.
     ''' </summary>
     Public Function UpdatedbEf_TempCrystal(idEf_TemCrystal As Integer, filedata() As Byte) As Integer
-        Return CInt(Execute("UPDATE dbEf_TempCrystal SET FileData = @FileData WHERE idEf_TemCrystal = @idEf_TemCrystal", False,
+        Return CInt(CLS_SqlData.ExecuteNonQuery(ConnectionString, "UPDATE dbEf_TempCrystal SET FileData = @FileData WHERE idEf_TemCrystal = @idEf_TemCrystal",
                             BytesParameter(filedata), CLS_SqlData.Param("@idEf_TemCrystal", idEf_TemCrystal)))
     End Function
 
@@ -129,17 +129,9 @@ Public Class CLS_FileAttach
                 CLS_SqlData.Param("@IdSec", Info.IdSec)}
     End Function
 
-    ''' <summary>
-    ''' Scalar gives the first column of the first row, otherwise the rows changed.
-    ''' </summary>
-    Private Function Execute(Sql As String, Scalar As Boolean, ParamArray Parameters As SqlParameter()) As Object
-        If Scalar Then Return CLS_SqlData.ExecuteScalar(ConnectionString, Sql, Parameters)
-        Return CLS_SqlData.ExecuteNonQuery(ConnectionString, Sql, Parameters)
-    End Function
-
     Private Function ScalarBytes(Sql As String, ParamArray Parameters As SqlParameter()) As Byte()
-        Dim value As Object = Execute(Sql, True, Parameters)
-        If value Is Nothing OrElse IsDBNull(value) Then Return Nothing
+        Dim value As Object = CLS_SqlData.ExecuteScalar(ConnectionString, Sql, Parameters)
+        If value Is Nothing Then Return Nothing
         Return DirectCast(value, Byte())
     End Function
 

@@ -19,8 +19,8 @@ Public Class CLS_FileFieldAttachmentDAO
     ''' The stored file name for the key, or an empty string when there is none.
     ''' </summary>
     Public Function GetFileName(BookId As Integer, SectionType As String, RowId As Integer, FieldName As String) As String
-        Dim value As Object = Execute("SELECT FileName FROM FileFieldAttachment" & KeyFilter, True, KeyParameters(BookId, SectionType, RowId, FieldName))
-        If value Is Nothing OrElse IsDBNull(value) Then Return String.Empty
+        Dim value As Object = CLS_SqlData.ExecuteScalar(ConnectionString, "SELECT FileName FROM FileFieldAttachment" & KeyFilter, KeyParameters(BookId, SectionType, RowId, FieldName))
+        If value Is Nothing Then Return String.Empty
         Return value.ToString()
     End Function
 
@@ -28,8 +28,8 @@ Public Class CLS_FileFieldAttachmentDAO
     ''' The stored bytes for the key, or Nothing when there is none.
     ''' </summary>
     Public Function GetFileData(BookId As Integer, SectionType As String, RowId As Integer, FieldName As String) As Byte()
-        Dim value As Object = Execute("SELECT FileData FROM FileFieldAttachment" & KeyFilter, True, KeyParameters(BookId, SectionType, RowId, FieldName))
-        If value Is Nothing OrElse IsDBNull(value) Then Return Nothing
+        Dim value As Object = CLS_SqlData.ExecuteScalar(ConnectionString, "SELECT FileData FROM FileFieldAttachment" & KeyFilter, KeyParameters(BookId, SectionType, RowId, FieldName))
+        If value Is Nothing Then Return Nothing
         Return DirectCast(value, Byte())
     End Function
 
@@ -39,7 +39,7 @@ Public Class CLS_FileFieldAttachmentDAO
     Public Function Insert(Info As EntityObjects.CLS_FileFieldAttachInfo) As Integer
         Dim sql As String = "INSERT INTO FileFieldAttachment (BookId, SectionType, RowId, FieldName, FileName, FileData, FileSize, ContentType, UploadDate, UserInitials) " &
                             "VALUES (@BookId, @SectionType, @RowId, @FieldName, @FileName, @FileData, @FileSize, @ContentType, @UploadDate, @UserInitials); SELECT CAST(SCOPE_IDENTITY() AS INT)"
-        Return CInt(Execute(sql, True, InfoParameters(Info)))
+        Return CInt(CLS_SqlData.ExecuteScalar(ConnectionString, sql, InfoParameters(Info)))
     End Function
 
     ''' <summary>
@@ -48,15 +48,15 @@ Public Class CLS_FileFieldAttachmentDAO
     Public Function Update(Info As EntityObjects.CLS_FileFieldAttachInfo) As Integer
         Dim sql As String = "UPDATE FileFieldAttachment SET FileName = @FileName, FileData = @FileData, FileSize = @FileSize, ContentType = @ContentType, " &
                             "UploadDate = @UploadDate, UserInitials = @UserInitials" & KeyFilter
-        Return CInt(Execute(sql, False, InfoParameters(Info)))
+        Return CInt(CLS_SqlData.ExecuteNonQuery(ConnectionString, sql, InfoParameters(Info)))
     End Function
 
     Public Function Delete(BookId As Integer, SectionType As String, RowId As Integer, FieldName As String) As Integer
-        Return CInt(Execute("DELETE FROM FileFieldAttachment" & KeyFilter, False, KeyParameters(BookId, SectionType, RowId, FieldName)))
+        Return CInt(CLS_SqlData.ExecuteNonQuery(ConnectionString, "DELETE FROM FileFieldAttachment" & KeyFilter, KeyParameters(BookId, SectionType, RowId, FieldName)))
     End Function
 
     Public Function Delete(Id As Integer) As Integer
-        Return CInt(Execute("DELETE FROM FileFieldAttachment WHERE Id = @Id", False, CLS_SqlData.Param("@Id", Id)))
+        Return CInt(CLS_SqlData.ExecuteNonQuery(ConnectionString, "DELETE FROM FileFieldAttachment WHERE Id = @Id", CLS_SqlData.Param("@Id", Id)))
     End Function
 
     Private Shared Function KeyParameters(BookId As Integer, SectionType As String, RowId As Integer, FieldName As String) As SqlParameter()
@@ -75,14 +75,6 @@ Public Class CLS_FileFieldAttachmentDAO
         parameters.Add(New SqlParameter("@UploadDate", SqlDbType.DateTime) With {.Value = Info.UploadDate})
         parameters.Add(CLS_SqlData.Param("@UserInitials", Info.UserInitials))
         Return parameters.ToArray()
-    End Function
-
-    ''' <summary>
-    ''' Scalar gives the first column of the first row, otherwise the rows changed.
-    ''' </summary>
-    Private Function Execute(Sql As String, Scalar As Boolean, ParamArray Parameters As SqlParameter()) As Object
-        If Scalar Then Return CLS_SqlData.ExecuteScalar(ConnectionString, Sql, Parameters)
-        Return CLS_SqlData.ExecuteNonQuery(ConnectionString, Sql, Parameters)
     End Function
 
 End Class
