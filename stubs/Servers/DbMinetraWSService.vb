@@ -69,7 +69,7 @@ Public Class DbMinetraWSService
 
     ' A project not yet kept gets a new id; one already kept (same id) is replaced.
     Public Function SaveProject(ByVal ProjectInfo As CLS_ProjectInfo) As Integer Implements IDbMinetraWS.SaveProject
-        If projects.RemoveAll(Function(p) p.Id = ProjectInfo.Id) = 0 Then
+        If projects.RemoveAll(Function(p) p.Id = ProjectInfo.Id AndAlso p.LicenseSerial = ProjectInfo.LicenseSerial) = 0 Then
             lastProjectId += 1
             ProjectInfo.Id = lastProjectId
         End If

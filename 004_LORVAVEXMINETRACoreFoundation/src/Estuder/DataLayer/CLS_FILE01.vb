@@ -42,7 +42,7 @@ Namespace Estuder.DataLayer
             Return CLS_SqlData.ExecuteNonQuery(ConnectionString, "UPDATE FILE01 SET IdPadre01 = @IdPadre01, Tipo01 = @Tipo01, Clave01 = @Clave01, DescCt01 = @DescCt01, DescLg01 = @DescLg01, " &
                                                "Param01 = @Param01, UrlDocumentation = @UrlDocumentation, archivo01 = @archivo01, ProgramCode = @ProgramCode, Icon = @Icon, " &
                                                "CreationDate = @CreationDate, ModificationDate = @ModificationDate, CreationUser = @CreationUser, ModificationUser = @ModificationUser, " &
-                                               "FileDate = @FileDate, FileSize = @FileSize, FileData = ISNULL(@FileData, FileData) WHERE Id = @Id;", Values(Info))
+                                               "FileDate = @FileDate, FileSize = @FileSize, FileData = COALESCE(@FileData, FileData) WHERE Id = @Id;", Values(Info))
         End Function
 
         ''' <summary>

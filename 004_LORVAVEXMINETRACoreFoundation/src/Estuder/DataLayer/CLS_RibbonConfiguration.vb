@@ -37,7 +37,7 @@ Namespace Estuder.DataLayer
         ''' The Id of the menu item of that name and program, 0 when there is none.
         ''' </summary>
         Public Function GetOptionMenu(OptionName As String, ProgramCode As String) As Integer
-            Return ScalarInteger("SELECT TOP 1 Id FROM MENU00 WHERE Opcion00 = @Opcion00 AND ProgramCode00 = @ProgramCode00 ORDER BY Id;",
+            Return ScalarInteger("SELECT TOP 1 Id FROM MENU00 WHERE Opcion00 = @Opcion00 AND (ProgramCode00 = @ProgramCode00 OR (@ProgramCode00 IS NULL AND ProgramCode00 IS NULL)) ORDER BY Id;",
                                  New Dictionary(Of String, Object) From {{"Opcion00", OptionName}, {"ProgramCode00", ProgramCode}})
         End Function
 
@@ -90,7 +90,7 @@ Namespace Estuder.DataLayer
         ''' The Id of the element of that program, type, name and parent; 0 when there is none.
         ''' </summary>
         Public Function RibbonGetElementId(ProgramCode As String, ItemType As Integer, Description As String, ParentId As Integer) As Integer
-            Return ScalarInteger("SELECT TOP 1 Id FROM RibbonConfiguration WHERE ProgramCode = @ProgramCode AND ItemType = @ItemType " &
+            Return ScalarInteger("SELECT TOP 1 Id FROM RibbonConfiguration WHERE (ProgramCode = @ProgramCode OR (@ProgramCode IS NULL AND ProgramCode IS NULL)) AND ItemType = @ItemType " &
                                  "AND Description = @Description AND ParentId = @ParentId ORDER BY Id;",
                                  New Dictionary(Of String, Object) From {{"ProgramCode", ProgramCode}, {"ItemType", ItemType}, {"Description", Description}, {"ParentId", ParentId}})
         End Function

@@ -55,10 +55,11 @@ Public Class CLS_FileAttach
     End Function
 
     ''' <summary>
-    ''' Rewrites every column of the row with Info.Id; returns the rows changed.
+    ''' Rewrites every column of the row with Info.Id, except that an attachment without FileData (read
+    ''' without its bytes) keeps the stored file; returns the rows changed.
     ''' </summary>
     Public Function Update(Info As EntityObjects.CLS_FileAttachInfo) As Integer
-        Dim sql As String = "UPDATE FileAttach SET FileName = @FileName, FileData = @FileData, FileSize = @FileSize, AttachDate = @AttachDate, " &
+        Dim sql As String = "UPDATE FileAttach SET FileName = @FileName, FileData = COALESCE(@FileData, FileData), FileSize = @FileSize, AttachDate = @AttachDate, " &
                             "ContentType = @ContentType, ProgramSec = @ProgramSec, IdSec = @IdSec WHERE Id = @Id"
         Dim parameters = InfoParameters(Info).ToList()
         parameters.Add(CLS_SqlData.Param("@Id", Info.Id))
