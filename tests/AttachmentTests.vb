@@ -33,7 +33,7 @@ Public Class AttachmentTests
         Assert.True(bal.FieldConfigurationIsValid(1, "H", 1, "F"))
     End Sub
 
-    ' Both are refused before the database is reached.
+    ' Both are refused before the database is reached, and the refused file is not held open.
     <Fact>
     Public Sub UploadFileDataRefusesMissingAndOversizedFiles()
         Dim bal As New CLS_FileAttach()
@@ -43,6 +43,8 @@ Public Class AttachmentTests
                 fs.SetLength(10485761)
             End Using
             Assert.Equal("El archivo no puede superar los 10 MB", Assert.Throws(Of Exception)(Function() bal.UploadFileData(New CLS_FileAttachInfo(), path)).Message)
+            Using New IO.FileStream(path, IO.FileMode.Open, IO.FileAccess.Write)
+            End Using
         Finally
             IO.File.Delete(path)
         End Try

@@ -25,12 +25,14 @@ Public Class GuardTests
         Menu.Columns.Add("Id", GetType(Integer))
         Menu.Columns.Add("Opcion00", GetType(String))
         Menu.Rows.Add(7, "Ventas")
+        Menu.Rows.Add(8, "Director's report")
         Dim Previous = [GLOBAL].CONFIG
         [GLOBAL].CONFIG = New Classes.CLS_CONFIG With {.SystemConnectionString = Closed}
         Try
             Dim Ribbon As New CLS_RibbonConfiguration
             Assert.Equal(7, Ribbon.GetMenuOptionId("Ventas", Menu))
             Assert.Equal(0, Ribbon.GetMenuOptionId("Compras", Menu))
+            Assert.Equal(8, Ribbon.GetMenuOptionId("Director's report", Menu))
             Assert.Equal(0, Ribbon.GetMenuOptionId("Ventas", Nothing))
             Assert.False(Ribbon.CreateRibbonPageOptions("P", New List(Of String), "X"))
             Assert.Equal(0, Ribbon.SaveParents(Nothing))

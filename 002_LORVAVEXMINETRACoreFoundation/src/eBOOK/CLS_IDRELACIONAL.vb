@@ -10,8 +10,8 @@ Public Class CLS_IDRELACIONAL
     Public Shared Sub GUARDAR_(ByVal CVE_BLOQ As Integer, ByVal NUM_DOC As Integer)
         Dim CONN As SqlClient.SqlConnection = Nothing
         Dim CMD As SqlClient.SqlCommand = Nothing
-        ' Any failure, including opening the connection, is only shown in a message box and never
-        ' rethrown, so callers cannot tell whether the row was written.
+        ' Any failure, including opening the connection, is shown in a message box and rethrown,
+        ' so callers know the row was not written.
         Try
             CONN = New SqlClient.SqlConnection([GLOBAL].CONFIG.CONN_STRING_BOOK)
             CONN.Open()
@@ -30,6 +30,7 @@ Public Class CLS_IDRELACIONAL
             End With
         Catch ex As Exception
             MessageBox.Show("Error al crear los bloques relacionados: " & ex.Message)
+            Throw
         Finally
             ' CONN stays Nothing if its constructor throws, so these checks skip cleanup of
             ' objects never created.
@@ -59,6 +60,7 @@ Public Class CLS_IDRELACIONAL
             End With
         Catch ex As Exception
             MessageBox.Show("Error actualizartipo de encabezado: " & ex.Message)
+            Throw
         Finally
             If CONN IsNot Nothing Then CONN.Close()
             If CMD IsNot Nothing Then CMD.Dispose()

@@ -352,7 +352,7 @@ CREATE TABLE Conf_TransfVirtual (
 );
 
 -- Columns of a virtual book, one row per mapped column (CLS_FileVirtualConf): source column Org_Col
--- fills book column Nom_Col. Inc_Col, Key_Col: 'T' or 'F'. Tip_Col: CLA, FEC, NUM, TXT.
+-- fills book column Nom_Col. Inc_Col, Key_Col: 'T' or 'F'. Tip_Col: CLA, FEC, NUM, TXT, OTR.
 CREATE TABLE FileVirtualConf (
     Cve_Bloq     int            NOT NULL,
     Nom_Col      nvarchar(128)  NOT NULL,

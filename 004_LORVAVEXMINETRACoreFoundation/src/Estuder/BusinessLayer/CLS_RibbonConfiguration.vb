@@ -41,7 +41,7 @@ Namespace Estuder.BusinessLayer
         Public Function GetMenuOptionId(OptionName As String, Menu As DataTable) As Integer
 
             If Not Menu Is Nothing AndAlso Menu.Rows.Count > 0 Then
-                Dim Filter As String = String.Format("{0}='{1}'", Menu.Columns(1).ColumnName, OptionName)
+                Dim Filter As String = String.Format("{0}='{1}'", Menu.Columns(1).ColumnName, Replace(OptionName, "'", "''"))
                 Dim RowsFound As DataRow() = Menu.[Select](Filter, String.Empty, DataViewRowState.CurrentRows)
                 If Not RowsFound Is Nothing Then
                     If RowsFound.Length > 0 Then Return RowsFound(0)(0)

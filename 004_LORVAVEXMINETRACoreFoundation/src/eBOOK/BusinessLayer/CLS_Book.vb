@@ -325,10 +325,10 @@ Namespace eBOOK.BusinessLayer
                         PreSavedBook.MandatoryProcess = Book.MandatoryProcess
                         PreSavedBook.MandatoryParameters = Book.MandatoryParameters
                         Try
-                            ' This save goes through a new instance, which uses the global system
-                            ' connection string rather than this instance's ConnectionString. Its
-                            ' failures are swallowed so verification still continues.
-                            Dim BLog As New CLS_Book
+                            ' This save goes through a new instance on this instance's
+                            ' ConnectionString. Its failures are swallowed so verification still
+                            ' continues.
+                            Dim BLog As New CLS_Book With {.ConnectionString = _ConnectionString}
                             BLog.Save(PreSavedBook)
                         Catch ex As Exception
                             'Silent Point

@@ -87,10 +87,9 @@ Namespace eBook.BusinessLayer
                         'determinando si tiene una llave principal,
                         'si es nula o de otro tipo, tendremos que agregar una localmente
                         Select Case fitype
-                            ' Only these four types produce a mapping. A field of any other type,
-                            ' Fecha included, is dropped from both the key columns and the field
-                            ' configurations.
+                            ' Every field type produces a mapping.
                             Case CLS_Template_Fields.eFieldTypes.Clave,
+                                CLS_Template_Fields.eFieldTypes.Fecha,
                                 CLS_Template_Fields.eFieldTypes.Numero,
                                 CLS_Template_Fields.eFieldTypes.Otro,
                                 CLS_Template_Fields.eFieldTypes.Texto
@@ -128,12 +127,12 @@ Namespace eBook.BusinessLayer
                                 If FieldConfigurations(i).IsKeyColumn Then cnf.Key_Col = "T" Else cnf.Key_Col = "F"
                                 cnf.Nom_Col = FieldConfigurations(i).ColumnName
                                 cnf.Org_Col = FieldConfigurations(i).OriginalColumn
-                                ' Otro matches no case here, so its Tip_Col keeps its default.
                                 Select Case FieldConfigurations(i).ColumnType
                                     Case CLS_Template_Fields.eFieldTypes.Clave : cnf.Tip_Col = "CLA"
                                     Case CLS_Template_Fields.eFieldTypes.Fecha : cnf.Tip_Col = "FEC"
                                     Case CLS_Template_Fields.eFieldTypes.Numero : cnf.Tip_Col = "NUM"
                                     Case CLS_Template_Fields.eFieldTypes.Texto : cnf.Tip_Col = "TXT"
+                                    Case CLS_Template_Fields.eFieldTypes.Otro : cnf.Tip_Col = "OTR"
                                 End Select
                                 cnf.Ult_Archivo = FieldConfigurations(i).LastFileName
                                 cnf.Ult_Import = FieldConfigurations(i).LastImportDate

@@ -136,7 +136,7 @@ Public Class CLS_FileAttach
         Try
             Dim fileInfo As New System.IO.FileInfo(FileFullName)
             If fileInfo.Exists Then
-                Dim stream As New System.IO.FileStream(fileInfo.FullName, IO.FileMode.Open, IO.FileAccess.Read)
+                Using stream As New System.IO.FileStream(fileInfo.FullName, IO.FileMode.Open, IO.FileAccess.Read)
                 ' The buffer is sized from the stream length, so the whole file is read before the
                 ' size check below.
                 Dim byteFile() As Byte = New Byte(CInt(stream.Length) - 1) {}
@@ -154,6 +154,7 @@ Public Class CLS_FileAttach
                 Else
                     Throw New Exception("El archivo no puede superar los 10 MB")
                 End If
+                End Using
             Else
                 Throw New Exception("El archivo no existe en la ruta especificada")
             End If

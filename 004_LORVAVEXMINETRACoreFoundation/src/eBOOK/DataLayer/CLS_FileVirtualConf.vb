@@ -2,7 +2,7 @@ Namespace eBOOK.DataLayer
     ''' <summary>
     ''' How one column of a virtual book is filled (row of FileVirtualConf): Org_Col of the source
     ''' goes into the book column Nom_Col. Inc_Col and Key_Col are "T" or "F"; Tip_Col is CLA, FEC,
-    ''' NUM or TXT.
+    ''' NUM, TXT or OTR.
     ''' </summary>
     Public Class CLS_FileVirtualConf
         Public Property Cve_Bloq As Integer

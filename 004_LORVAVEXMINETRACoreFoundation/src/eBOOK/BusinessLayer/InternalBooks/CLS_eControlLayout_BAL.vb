@@ -215,7 +215,7 @@ Namespace eBOOK.BusinessLayer.InternalBooks
                 ' The existing user record is looked up only so its Id can be reused, which makes
                 ' Save update that row instead of inserting a second one. When nothing is found, a
                 ' fresh record is handed to Save.
-                Dim oInfo As CLS_eControlLayout_Info = GetUserLayout(UserName, linfo.FormName, linfo.LayoutName, String.Empty)
+                Dim oInfo As CLS_eControlLayout_Info = GetUserLayout(UserName, linfo.FormName, linfo.LayoutName, linfo.ExtraKey)
                 If oInfo Is Nothing Then
                     oInfo = New CLS_eControlLayout_Info()
                 End If
