@@ -1,5 +1,5 @@
 ' Stand-in for the Guardata account service (WCF, basicHttpBinding, contract GuardataService.IService),
-' the server that 001's GuardataService.ServiceClient calls. Contacts are kept in memory and looked up for
+' the server that Chk_Net's GuardataService.ServiceClient calls. Contacts are kept in memory and looked up for
 ' real; activation (ActivateUser) and purchase (RegisterGuardataPurchase) always refuse with a fault.
 Imports LORVAVEX.MINETRA.WinForms.Chk_Net.GuardataService
 
