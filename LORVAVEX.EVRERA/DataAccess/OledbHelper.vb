@@ -33,8 +33,8 @@ Public Class OledbHelper
 
         Try
 
-            Dim cmd As OleDbDataAdapter = New OleDbDataAdapter(sql, cn)
-            cmd.Fill(dt)
+            Dim da As OleDbDataAdapter = New OleDbDataAdapter(sql, cn)
+            da.Fill(dt)
 
             retorno = dt
 
