@@ -2,8 +2,6 @@ Option Strict Off
 Option Explicit On
 
 Imports System.ComponentModel
-Imports Procnasa
-
 Imports System.Web.Services
 Imports System.Web.Services.Protocols
 Imports System.Xml.Serialization
