@@ -398,16 +398,16 @@ Namespace Estuder.EntityObjects
         End Property
 
         ''' <summary>
-        ''' This _Id field backs LastProductionProjectId, not Id. Id uses _configurationId, so do
+        ''' This _LastProductionProjectId field backs LastProductionProjectId, not Id. Id uses _configurationId, so do
         ''' not swap the two when editing.
         ''' </summary>
-        Dim _Id As Integer
+        Dim _LastProductionProjectId As Integer
         Public Property LastProductionProjectId() As Integer
             Get
-                Return _Id
+                Return _LastProductionProjectId
             End Get
             Set(ByVal Value As Integer)
-                _Id = Value
+                _LastProductionProjectId = Value
             End Set
         End Property
 
