@@ -18,7 +18,6 @@ Public Class CLS_IDRELACIONAL
             CMD = New SqlClient.SqlCommand
             With CMD
                 .Connection = CONN
-                Dim TEMP_CONN_TIME_OUT = CMD.Connection.ConnectionTimeout
                 ' CommandTimeout is in seconds, so 99 replaces the 30-second SqlCommand default.
                 .CommandTimeout = 99
                 .CommandText = [GLOBAL].varCTE.SP_CREAR_ID_RELACIONAL
@@ -49,7 +48,6 @@ Public Class CLS_IDRELACIONAL
             CMD = New SqlClient.SqlCommand
             With CMD
                 .Connection = CONN
-                Dim TEMP_CONN_TIME_OUT = CMD.Connection.ConnectionTimeout
                 .CommandTimeout = 99
                 .CommandText = [GLOBAL].varCTE.SP_ACTUALIZAR_CVE_ENC_BLOQUE_REL
                 .CommandType = CommandType.StoredProcedure
