@@ -35,10 +35,10 @@ Namespace eBook.EntityObjects.InternalBooks
 #Region "Variables"
 
         ''' <summary>
-        ''' Backs Id, not ScheduleId, despite its name. ScheduleId keeps its own implicit field, so
+        ''' Backs Id, not ScheduleId. ScheduleId keeps its own implicit field, so
         ''' setting one never changes the other.
         ''' </summary>
-        Private _SchdID As Integer
+        Private _Id As Integer
         Private _Code As String
         Private _Name As String
         Private _Description As String
@@ -60,10 +60,10 @@ Namespace eBook.EntityObjects.InternalBooks
 
         Public Property Id As Integer
             Get
-                Return _SchdID
+                Return _Id
             End Get
             Set(ByVal Value As Integer)
-                _SchdID = Value
+                _Id = Value
             End Set
         End Property
 
