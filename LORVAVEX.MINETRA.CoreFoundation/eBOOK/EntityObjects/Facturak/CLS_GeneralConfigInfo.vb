@@ -161,7 +161,7 @@ Public Class CLS_GeneralConfigInfo
     ''' This is a plain Integer, not eImportProcessPrefacturas. It must hold one of that enum's
     ''' explicit values, 0 to 4. The default 0 is Ninguno.
     ''' </summary>
-    Public Property ImportProcessPrefacturas As Integer = 0
+    Public Property ImportProcessPrefacturas As Integer = eImportProcessPrefacturas.Ninguno
     Public Property ImportInputDirectory As String = IO.Path.Combine(Environment.CurrentDirectory, "ImportXMLtoDB")
     Public Property ValidateforWebService As Boolean = True
     Public Property ValidateXMLforWebService As Boolean = True
@@ -211,7 +211,7 @@ Public Class CLS_GeneralConfigInfo
     ''' This is a plain Integer read as eCxC_IdProcesoDeContabilizacion. The default 0 is
     ''' CxC_FacturakStandard.
     ''' </summary>
-    Public Property idCxCProcesoDeContabilizacion As Integer = 0
+    Public Property idCxCProcesoDeContabilizacion As Integer = eCxC_IdProcesoDeContabilizacion.CxC_FacturakStandard
     Public Property SeriePAGDefault As String = "PAG"
     Public Property TipoPagoClientes As eTipoClientePago = eTipoClientePago.DefaultC
     Public Property CorreosPago As String = String.Empty
