@@ -131,42 +131,41 @@ Namespace ABCP.BusinessLayer
         Function ConfigurationIsValid(MessageInfo As CLS_MessageInfo) As Boolean
             Try
                 If MessageInfo IsNot Nothing Then
-                    Dim _MessageInfo = MessageInfo
-                    If _MessageInfo.DestinationId <= 0 Then
+                    If MessageInfo.DestinationId <= 0 Then
                         Throw New Exception("Debe Seleccionar un Mensaje o Aviso de Sistema")
                     End If
-                    If _MessageInfo.MessageType = CLS_MessageInfo.eMessageType.HTMLMail Then
-                        If String.IsNullOrEmpty(_MessageInfo.HTMLField) Then
+                    If MessageInfo.MessageType = CLS_MessageInfo.eMessageType.HTMLMail Then
+                        If String.IsNullOrEmpty(MessageInfo.HTMLField) Then
                             Throw New Exception("El mensaje a enviar no puede estar vacío o sin formato.")
                         End If
-                        If String.IsNullOrEmpty(_MessageInfo.Asunto) Then
+                        If String.IsNullOrEmpty(MessageInfo.Asunto) Then
                             Throw New Exception("Debe introducir Asunto.")
                         End If
                     Else
-                        If String.IsNullOrEmpty(_MessageInfo.Message) Then
+                        If String.IsNullOrEmpty(MessageInfo.Message) Then
                             Throw New Exception("El mensaje a enviar no puede estar vacío.")
                         End If
                     End If
-                    If _MessageInfo.SenderId <= 0 Then
+                    If MessageInfo.SenderId <= 0 Then
                         Throw New Exception("Error en el id del Remitente")
                     End If
-                    If String.IsNullOrEmpty(_MessageInfo.SenderName) Then
+                    If String.IsNullOrEmpty(MessageInfo.SenderName) Then
                         Throw New Exception("Error en el nombre del Remitente")
                     End If
-                    If _MessageInfo.MessageType = CLS_MessageInfo.eMessageType.Notification Then
+                    If MessageInfo.MessageType = CLS_MessageInfo.eMessageType.Notification Then
                         ' Dates before 1 Jan 1950 count as unset, so the default Date value is
                         ' rejected.
-                        If _MessageInfo.InitialDate < New Date(1950, 1, 1) Then
+                        If MessageInfo.InitialDate < New Date(1950, 1, 1) Then
                             Throw New Exception("Debe introducir una Fecha de Inicio válida")
                         End If
-                        If _MessageInfo.FinalDate < New Date(1950, 1, 1) Then
+                        If MessageInfo.FinalDate < New Date(1950, 1, 1) Then
                             Throw New Exception("Debe introducir una Fecha Final vÃ¡lidat")
                         End If
                         ' An inverted range is repaired, not rejected: start 10:00 with end 09:00
                         ' becomes end 10:30. This changes the caller's object, so Save stores the
                         ' corrected end.
-                        If _MessageInfo.InitialDate > _MessageInfo.FinalDate Then
-                            _MessageInfo.FinalDate = _MessageInfo.InitialDate.AddMinutes(30)
+                        If MessageInfo.InitialDate > MessageInfo.FinalDate Then
+                            MessageInfo.FinalDate = MessageInfo.InitialDate.AddMinutes(30)
                         End If
                     End If
                     Return True

@@ -39,11 +39,9 @@ Namespace ABCP.BusinessLayer
             Try
                 If PermissionInfo IsNot Nothing Then
                     If PermissionInfo.Id = 0 Then
-                        Dim Id As Integer = DataObject.Insert(PermissionInfo)
-                        Return Id
+                        Return DataObject.Insert(PermissionInfo)
                     Else
-                        Dim Id As Integer = DataObject.Update(PermissionInfo)
-                        Return Id
+                        Return DataObject.Update(PermissionInfo)
                     End If
                 Else
                     Throw New Exception("No se puede comprobar configuraci?- de un objeto nulo")

@@ -281,8 +281,7 @@ Namespace Estuder.BusinessLayer
         Public Function RibbonGetElementId(RibbonConfigurationInfo As CLS_RibbonConfigurationInfo) As Integer
 
             Try
-                Dim Info = RibbonConfigurationInfo
-                Return _dac.RibbonGetElementId(Info.ProgramCode, Info.ItemType, Info.Descripcion, Info.ParentId)
+                Return _dac.RibbonGetElementId(RibbonConfigurationInfo.ProgramCode, RibbonConfigurationInfo.ItemType, RibbonConfigurationInfo.Descripcion, RibbonConfigurationInfo.ParentId)
             Catch ex As Exception
                 Throw New Exception(String.Format("No se encontró el elemento. Error: {0}", ex.Message))
             End Try

@@ -52,13 +52,10 @@ Namespace eBOOK.BusinessLayer
         Public Function Save(ByVal BookInfo As CLS_BookInfo) As Integer
             Try
                 If Not BookInfo Is Nothing Then
-                    Dim BookUdp As CLS_BookInfo = BookInfo
-                    Dim BookId As Integer = 0
-                    If BookUdp.Id = 0 Then
-                        BookId = _Data.Insert(BookInfo)
-                        BookUdp.Id = BookId
+                    If BookInfo.Id = 0 Then
+                        BookInfo.Id = _Data.Insert(BookInfo)
                     Else
-                        BookId = _Data.Update(BookInfo)
+                        _Data.Update(BookInfo)
                     End If
                     Return BookInfo.Id
                 Else
@@ -124,17 +121,16 @@ Namespace eBOOK.BusinessLayer
                 If Not BookInfo Is Nothing Then
                     ' The book must already be saved, because its Id names the default tables.
                     If BookInfo.Id > 0 Then
-                        Dim MyBookUdp = BookInfo
                         ' Explicit table names win. Otherwise Id 42 gives "BookData_Enc_42" and
                         ' "BookData_Det_42".
-                        Dim MaestraTableName As String = IIf(Not String.IsNullOrEmpty(MyBookUdp.HeaderTableName), MyBookUdp.HeaderTableName, String.Format("BookData_Enc_{0}", MyBookUdp.Id))
-                        Dim DetailTableName As String = IIf(Not String.IsNullOrEmpty(MyBookUdp.DetailTableName), MyBookUdp.DetailTableName, String.Format("BookData_Det_{0}", MyBookUdp.Id))
+                        Dim MaestraTableName As String = IIf(Not String.IsNullOrEmpty(BookInfo.HeaderTableName), BookInfo.HeaderTableName, String.Format("BookData_Enc_{0}", BookInfo.Id))
+                        Dim DetailTableName As String = IIf(Not String.IsNullOrEmpty(BookInfo.DetailTableName), BookInfo.DetailTableName, String.Format("BookData_Det_{0}", BookInfo.Id))
                         Dim Data As New CLS_MAESTRA With {.ConnectionString = Me._ConnectionString}
-                        Dim InfoReturn = Data.CreateTabEnc(MaestraTableName, MyBookUdp.TemplateId)
+                        Dim InfoReturn = Data.CreateTabEnc(MaestraTableName, BookInfo.TemplateId)
                         ' A negative result means failure. The detail table is only attempted
                         ' after the master table succeeds, and the detail result is returned.
                         If InfoReturn >= 0 Then
-                            InfoReturn = Data.CreateTabDet(DetailTableName, MyBookUdp.TemplateId)
+                            InfoReturn = Data.CreateTabDet(DetailTableName, BookInfo.TemplateId)
                             If InfoReturn < 0 Then Throw New Exception("La tabla Detalle del Libro no pudo ser creada")
                         Else
                             Throw New Exception("La tabla Maestra del Libro no pudo ser creada")

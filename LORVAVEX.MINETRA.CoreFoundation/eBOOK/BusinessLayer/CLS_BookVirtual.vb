@@ -81,12 +81,10 @@ Namespace eBook.BusinessLayer
                     .KeyCols = New CLS_Conf_TransfVirtual() {}
                     'Construyendo FieldConfiguration
                     .FieldConfigurations = New List(Of CLS_FileVirtualConf)
-                    Dim fitype As CLS_Template_Fields.eFieldTypes
                     For i As Integer = 0 To FieldConfigurations.Count - 1
-                        fitype = FieldConfigurations(i).ColumnType
                         'determinando si tiene una llave principal,
                         'si es nula o de otro tipo, tendremos que agregar una localmente
-                        Select Case fitype
+                        Select Case FieldConfigurations(i).ColumnType
                             ' Every field type produces a mapping.
                             Case CLS_Template_Fields.eFieldTypes.Clave,
                                 CLS_Template_Fields.eFieldTypes.Fecha,

@@ -27,13 +27,11 @@ Public Class CLS_FileAttach
     ''' </summary>
     Public Function GetFileAttach(ProgramSec As String, IdSec As Integer, IncludeFileData As Boolean, LastRecord As Boolean) As EntityObjects.CLS_FileAttachInfo
         Dim sql As String = "SELECT TOP 1 " & SelectList(IncludeFileData) & " FROM FileAttach WHERE ProgramSec = @ProgramSec AND IdSec = @IdSec ORDER BY Id" & If(LastRecord, " DESC", "")
-        Dim list = Query(sql, IncludeFileData, CLS_SqlData.Param("@ProgramSec", ProgramSec), CLS_SqlData.Param("@IdSec", IdSec))
-        Return list.FirstOrDefault()
+        Return Query(sql, IncludeFileData, CLS_SqlData.Param("@ProgramSec", ProgramSec), CLS_SqlData.Param("@IdSec", IdSec)).FirstOrDefault()
     End Function
 
     Public Function GetFileAttach(Id As Integer, IncludeFileData As Boolean) As EntityObjects.CLS_FileAttachInfo
-        Dim list = Query("SELECT " & SelectList(IncludeFileData) & " FROM FileAttach WHERE Id = @Id", IncludeFileData, CLS_SqlData.Param("@Id", Id))
-        Return list.FirstOrDefault()
+        Return Query("SELECT " & SelectList(IncludeFileData) & " FROM FileAttach WHERE Id = @Id", IncludeFileData, CLS_SqlData.Param("@Id", Id)).FirstOrDefault()
     End Function
 
     Public Function GetFileData(Id As Integer) As Byte()

@@ -211,20 +211,19 @@ Namespace eBOOK.BusinessLayer.InternalBooks
         ''' </summary>
         Public Function SaveUserLayout(ByVal UserName As String, ByVal EntityObject As CLS_eControlLayout_Info) As Integer
             Try
-                Dim linfo As CLS_eControlLayout_Info = EntityObject
                 ' The existing user record is looked up only so its Id can be reused, which makes
                 ' Save update that row instead of inserting a second one. When nothing is found, a
                 ' fresh record is handed to Save.
-                Dim oInfo As CLS_eControlLayout_Info = GetUserLayout(UserName, linfo.FormName, linfo.LayoutName, linfo.ExtraKey)
+                Dim oInfo As CLS_eControlLayout_Info = GetUserLayout(UserName, EntityObject.FormName, EntityObject.LayoutName, EntityObject.ExtraKey)
                 If oInfo Is Nothing Then
                     oInfo = New CLS_eControlLayout_Info()
                 End If
 
                 With oInfo
-                    .FormName = linfo.FormName
-                    .LayoutName = linfo.LayoutName
-                    .ExtraKey = linfo.ExtraKey
-                    .LayoutXml = linfo.LayoutXml
+                    .FormName = EntityObject.FormName
+                    .LayoutName = EntityObject.LayoutName
+                    .ExtraKey = EntityObject.ExtraKey
+                    .LayoutXml = EntityObject.LayoutXml
                     ' This flag separates a user layout from the project default saved by
                     ' SaveDefaultLayout, which sets it to True.
                     .IsDefault = False
@@ -243,17 +242,16 @@ Namespace eBOOK.BusinessLayer.InternalBooks
         ''' </summary>
         Public Function SaveDefaultLayout(ByVal EntityObject As CLS_eControlLayout_Info) As Integer
             Try
-                Dim linfo As CLS_eControlLayout_Info = EntityObject
-                Dim oInfo As CLS_eControlLayout_Info = GetDefaultLayout(linfo.FormName, linfo.LayoutName, linfo.ExtraKey)
+                Dim oInfo As CLS_eControlLayout_Info = GetDefaultLayout(EntityObject.FormName, EntityObject.LayoutName, EntityObject.ExtraKey)
                 If oInfo Is Nothing Then
                     oInfo = New CLS_eControlLayout_Info()
                 End If
 
                 With oInfo
-                    .FormName = linfo.FormName
-                    .LayoutName = linfo.LayoutName
-                    .ExtraKey = linfo.ExtraKey
-                    .LayoutXml = linfo.LayoutXml
+                    .FormName = EntityObject.FormName
+                    .LayoutName = EntityObject.LayoutName
+                    .ExtraKey = EntityObject.ExtraKey
+                    .LayoutXml = EntityObject.LayoutXml
                     .IsDefault = True
                 End With
 
@@ -273,16 +271,15 @@ Namespace eBOOK.BusinessLayer.InternalBooks
             Try
 
                 If Not EntityObject Is Nothing Then
-                    Dim oInfo As CLS_eControlLayout_Info = EntityObject
                     ' An Id of 0 means the record is new and gets inserted. The return value is
                     ' then whatever the insert gives back.
-                    If oInfo.Id = 0 Then
+                    If EntityObject.Id = 0 Then
                         Return m_eControlLayout_DAL.Insert(EntityObject)
                     Else
                         ' On update, the caller gets the same Id back only if at least one row
                         ' changed. Otherwise it gets 0, so 0 means nothing was saved.
                         If (m_eControlLayout_DAL.Update(EntityObject)) > 0 Then
-                            Return oInfo.Id
+                            Return EntityObject.Id
                         Else
                             Return 0
                         End If
