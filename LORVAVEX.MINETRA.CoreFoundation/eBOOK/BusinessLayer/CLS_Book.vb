@@ -367,9 +367,7 @@ Namespace eBOOK.BusinessLayer
                     ' default table names. Helps are matched by name last.
                     With BookStruct.Book
                         .TemplateId = TemplateId
-                        ' Save returns an Integer that is held as a String here and converted back
-                        ' to Integer on return.
-                        Dim ReturnId As String = Me.Save(BookStruct.Book)
+                        Dim ReturnId As Integer = Me.Save(BookStruct.Book)
                         ''Creamos las Tablas del Libro
                         Me.CreateNormalBookTables(BookStruct.Book)
                         ''Agregamos Funciones Helps Predefinidas

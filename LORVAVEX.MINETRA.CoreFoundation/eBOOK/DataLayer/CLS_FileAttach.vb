@@ -61,7 +61,7 @@ Public Class CLS_FileAttach
                             "ContentType = @ContentType, ProgramSec = @ProgramSec, IdSec = @IdSec WHERE Id = @Id"
         Dim parameters = InfoParameters(Info).ToList()
         parameters.Add(CLS_SqlData.Param("@Id", Info.Id))
-        Return CInt(CLS_SqlData.ExecuteNonQuery(ConnectionString, sql, parameters.ToArray()))
+        Return CLS_SqlData.ExecuteNonQuery(ConnectionString, sql, parameters.ToArray())
     End Function
 
     Public Sub Delete(Id As Integer)
@@ -106,8 +106,8 @@ Public Class CLS_FileAttach
     ''' Replaces the bytes of one Crystal template; returns the rows changed.
     ''' </summary>
     Public Function UpdatedbEf_TempCrystal(idEf_TemCrystal As Integer, filedata() As Byte) As Integer
-        Return CInt(CLS_SqlData.ExecuteNonQuery(ConnectionString, "UPDATE dbEf_TempCrystal SET FileData = @FileData WHERE idEf_TemCrystal = @idEf_TemCrystal",
-                            BytesParameter(filedata), CLS_SqlData.Param("@idEf_TemCrystal", idEf_TemCrystal)))
+        Return CLS_SqlData.ExecuteNonQuery(ConnectionString, "UPDATE dbEf_TempCrystal SET FileData = @FileData WHERE idEf_TemCrystal = @idEf_TemCrystal",
+                            BytesParameter(filedata), CLS_SqlData.Param("@idEf_TemCrystal", idEf_TemCrystal))
     End Function
 
     Private Shared Function SelectList(IncludeFileData As Boolean) As String

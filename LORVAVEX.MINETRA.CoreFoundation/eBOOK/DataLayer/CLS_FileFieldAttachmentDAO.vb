@@ -48,15 +48,15 @@ Public Class CLS_FileFieldAttachmentDAO
     Public Function Update(Info As EntityObjects.CLS_FileFieldAttachInfo) As Integer
         Dim sql As String = "UPDATE FileFieldAttachment SET FileName = @FileName, FileData = @FileData, FileSize = @FileSize, ContentType = @ContentType, " &
                             "UploadDate = @UploadDate, UserInitials = @UserInitials" & KeyFilter
-        Return CInt(CLS_SqlData.ExecuteNonQuery(ConnectionString, sql, InfoParameters(Info)))
+        Return CLS_SqlData.ExecuteNonQuery(ConnectionString, sql, InfoParameters(Info))
     End Function
 
     Public Function Delete(BookId As Integer, SectionType As String, RowId As Integer, FieldName As String) As Integer
-        Return CInt(CLS_SqlData.ExecuteNonQuery(ConnectionString, "DELETE FROM FileFieldAttachment" & KeyFilter, KeyParameters(BookId, SectionType, RowId, FieldName)))
+        Return CLS_SqlData.ExecuteNonQuery(ConnectionString, "DELETE FROM FileFieldAttachment" & KeyFilter, KeyParameters(BookId, SectionType, RowId, FieldName))
     End Function
 
     Public Function Delete(Id As Integer) As Integer
-        Return CInt(CLS_SqlData.ExecuteNonQuery(ConnectionString, "DELETE FROM FileFieldAttachment WHERE Id = @Id", CLS_SqlData.Param("@Id", Id)))
+        Return CLS_SqlData.ExecuteNonQuery(ConnectionString, "DELETE FROM FileFieldAttachment WHERE Id = @Id", CLS_SqlData.Param("@Id", Id))
     End Function
 
     Private Shared Function KeyParameters(BookId As Integer, SectionType As String, RowId As Integer, FieldName As String) As SqlParameter()
