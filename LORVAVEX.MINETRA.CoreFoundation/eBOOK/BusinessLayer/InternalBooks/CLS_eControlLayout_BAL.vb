@@ -85,7 +85,7 @@ Namespace eBOOK.BusinessLayer.InternalBooks
                 Dim BookInfo As New CLS_BookInfo With {
                     .Name = m_BookName,
                     .Description = m_BookName,
-                    .Status = 0
+                    .Status = CLS_BookInfo.eStatus.Active
                 }
                 Dim m_Template As New CLS_Template With {
                     .Version = TemplateVersion,
