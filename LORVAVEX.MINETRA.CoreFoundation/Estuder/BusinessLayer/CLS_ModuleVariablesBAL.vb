@@ -2,19 +2,19 @@ Imports LORVAVEX.MINETRA.CoreFoundation.Estuder.EntityObjects
 Imports LORVAVEX.MINETRA.CoreFoundation.Estuder.DataLayer
 Namespace Estuder.BusinessLayer
 Public Class CLS_ModuleVariablesBAL
-    Private _Strings As String
+    Private _ConnectionString As String
     ''' <summary>
     ''' Set this before any call; only this setter passes the string on to the handler, which is
     ''' created with the object.
     ''' </summary>
     Public Property ConnectionString() As String
         Get
-            Return _Strings
+            Return _ConnectionString
         End Get
         Set(ByVal value As String)
-            _Strings = value
+            _ConnectionString = value
             If _Handler IsNot Nothing Then
-                _Handler.ConnectionString = _Strings
+                _Handler.ConnectionString = _ConnectionString
             End If
         End Set
     End Property

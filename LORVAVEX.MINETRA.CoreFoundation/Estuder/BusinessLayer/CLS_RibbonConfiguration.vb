@@ -172,8 +172,8 @@ Namespace Estuder.BusinessLayer
                 GroupInfo.Id = InsertParent(GroupInfo)
             Else
                 ' se debe validar el orden
-                Dim _order As Integer = _dac.RibbonGetFieldValue(GroupInfo.Id, "ChildOrder")
-                If GroupInfo.[Order] <> _order Then
+                Dim StoredOrder As Integer = _dac.RibbonGetFieldValue(GroupInfo.Id, "ChildOrder")
+                If GroupInfo.[Order] <> StoredOrder Then
                     Me._dac.RibbonUpdateOrder(GroupInfo.Id, GroupInfo.[Order])
                 End If
             End If
@@ -194,8 +194,8 @@ Namespace Estuder.BusinessLayer
             For Each OptionName As String In MenuOptions
 
 
-                Dim _Info As New CLS_RibbonConfigurationInfo
-                With _Info
+                Dim ItemInfo As New CLS_RibbonConfigurationInfo
+                With ItemInfo
                     .MenuOptionId = _dac.GetOptionMenu(OptionName, ProgramCode)
                     .Descripcion = OptionName
                     .ItemType = 2
@@ -207,13 +207,13 @@ Namespace Estuder.BusinessLayer
 
                 ' Existing items are matched by name under this group and only have their order
                 ' corrected, so running this again adds no duplicates.
-                If _Info.Id <= 0 Then
-                    _Info.Id = InsertChild(_Info)
+                If ItemInfo.Id <= 0 Then
+                    ItemInfo.Id = InsertChild(ItemInfo)
                 Else
                     ' se debe validar el orden
-                    Dim _order As Integer = _dac.RibbonGetFieldValue(_Info.Id, "ChildOrder")
-                    If _Info.[Order] <> _order Then
-                        Me._dac.RibbonUpdateOrder(_Info.Id, _Info.[Order])
+                    Dim StoredOrder As Integer = _dac.RibbonGetFieldValue(ItemInfo.Id, "ChildOrder")
+                    If ItemInfo.[Order] <> StoredOrder Then
+                        Me._dac.RibbonUpdateOrder(ItemInfo.Id, ItemInfo.[Order])
                     End If
                 End If
 

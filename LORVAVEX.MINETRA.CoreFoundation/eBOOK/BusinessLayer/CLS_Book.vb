@@ -74,17 +74,17 @@ Namespace eBOOK.BusinessLayer
 
         Public Function GetRelatedFileName(ByVal BookId As Integer) As String
             Try
-                Dim FilDat As New CLS_FileAttach With {.ConnectionString = Me.ConnectionString}
-                Dim FilAdd As New CLS_FileAttachInfo
-                FilAdd.ProgramSec = "CLS_Book"
-                FilAdd.IdSec = BookId
+                Dim Attachments As New CLS_FileAttach With {.ConnectionString = Me.ConnectionString}
+                Dim Filter As New CLS_FileAttachInfo
+                Filter.ProgramSec = "CLS_Book"
+                Filter.IdSec = BookId
                 ' Attachments are keyed by the owner name "CLS_Book" plus the book id. Only the
                 ' first match is used, and its path is stripped: "C:\docs\a.pdf" gives "a.pdf". No
                 ' attachment gives an empty string.
-                Dim FilLst = FilDat.SimpleHelpFindBy(FilAdd)
-                If Not FilLst Is Nothing Then
-                    If FilLst.Count > 0 Then
-                        Return IO.Path.GetFileName(FilLst(0).FileName)
+                Dim Files = Attachments.SimpleHelpFindBy(Filter)
+                If Not Files Is Nothing Then
+                    If Files.Count > 0 Then
+                        Return IO.Path.GetFileName(Files(0).FileName)
                     End If
                 End If
                 Return String.Empty
@@ -171,15 +171,15 @@ Namespace eBOOK.BusinessLayer
         Public Function GetBookName(ByVal BookId As Integer) As String
             Dim BookName As String = String.Empty
             Try
-                Dim BookUdp As New CLS_BookInfo
-                Dim LstBook As List(Of CLS_BookInfo)
-                BookUdp.Id = BookId
-                LstBook = _Data.SimpleHelp_FindBy(BookUdp)
-                If Not LstBook Is Nothing Then
+                Dim Filter As New CLS_BookInfo
+                Dim Books As List(Of CLS_BookInfo)
+                Filter.Id = BookId
+                Books = _Data.SimpleHelp_FindBy(Filter)
+                If Not Books Is Nothing Then
                     ' Returns an empty name when nothing matches or the first match has no
                     ' positive Id.
-                    If LstBook.Count > 0 AndAlso LstBook(0).Id > 0 Then
-                        BookName = LstBook(0).Name
+                    If Books.Count > 0 AndAlso Books(0).Id > 0 Then
+                        BookName = Books(0).Name
                     End If
                 End If
             Catch ex As Exception
@@ -324,8 +324,8 @@ Namespace eBOOK.BusinessLayer
                             ' This save goes through a new instance on this instance's
                             ' ConnectionString. Its failures are swallowed so verification still
                             ' continues.
-                            Dim BLog As New CLS_Book With {.ConnectionString = _ConnectionString}
-                            BLog.Save(PreSavedBook)
+                            Dim Books As New CLS_Book With {.ConnectionString = _ConnectionString}
+                            Books.Save(PreSavedBook)
                         Catch ex As Exception
                             'Silent Point
                         End Try

@@ -5,7 +5,7 @@ Namespace eBOOK.BusinessLayer
 Public Class CLS_INTEGRATOR
 
 #Region "VARIABLES"
-    Private lcl_INTEGRATOR As New LORVAVEX.MINETRA.CoreFoundation.eBOOK.DataLayer.CLS_INTEGRATOR
+    Private _Data As New LORVAVEX.MINETRA.CoreFoundation.eBOOK.DataLayer.CLS_INTEGRATOR
 #End Region
 
 #Region "PROPIEDADES"
@@ -17,10 +17,10 @@ Public Class CLS_INTEGRATOR
 ''' </summary>
 Public Property ConnectionString() As String
         Get
-            ConnectionString = lcl_INTEGRATOR.ConnectionString
+            ConnectionString = _Data.ConnectionString
         End Get
         Set(ByVal value As String)
-            lcl_INTEGRATOR.ConnectionString = value
+            _Data.ConnectionString = value
         End Set
     End Property
 
@@ -46,11 +46,11 @@ Public Property ConnectionString() As String
 
 
     Public Function GetDocumentId(ByVal BookName As String, ByVal Filter As String) As Integer
-        Return lcl_INTEGRATOR.GetDocumentId(BookName, Filter)
+        Return _Data.GetDocumentId(BookName, Filter)
     End Function
 
     Public Sub SaveRelationalFieldValue(ByVal BookName As String, ByVal dt As DataTable)
-        lcl_INTEGRATOR.SaveRelationalFieldValue(BookName, dt)
+        _Data.SaveRelationalFieldValue(BookName, dt)
     End Sub
 
 #End Region

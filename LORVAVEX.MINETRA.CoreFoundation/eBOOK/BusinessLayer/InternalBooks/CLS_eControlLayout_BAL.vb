@@ -87,12 +87,12 @@ Namespace eBOOK.BusinessLayer.InternalBooks
                     .Description = m_BookName,
                     .Status = CLS_BookInfo.eStatus.Active
                 }
-                Dim m_Template As New CLS_Template With {
+                Dim Template As New CLS_Template With {
                     .Version = TemplateVersion,
                     .Description = m_BookName,
                     .Fields = GetTemplateFieldStruct()
                 }
-                Return New CLS_BookStructure(AssemblyName, BookInfo, BusinessObjectName, m_Template)
+                Return New CLS_BookStructure(AssemblyName, BookInfo, BusinessObjectName, Template)
             Catch ex As Exception
                 Dim strError As String = String.Format("Error al obtener la estructura del libro: {0}", ex.Message)
                 Console.WriteLine(strError)
