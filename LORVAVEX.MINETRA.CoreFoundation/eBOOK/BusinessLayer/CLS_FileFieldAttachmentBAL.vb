@@ -43,9 +43,9 @@ Public Class CLS_FileFieldAttachmentBAL
         Catch ex As Exception
             ' Any failure, including a validation message, reaches callers as a plain Exception
             ' whose message wraps the original one.
-            Dim text As String = String.Format("Ocurrió el siguiente error: {0}, intente nuevamente", ex.Message)
-            Console.WriteLine(text)
-            Throw New Exception(text)
+            Dim ErrorMessage As String = String.Format("Ocurrió el siguiente error: {0}, intente nuevamente", ex.Message)
+            Console.WriteLine(ErrorMessage)
+            Throw New Exception(ErrorMessage)
         End Try
     End Function
 
@@ -153,9 +153,9 @@ Public Class CLS_FileFieldAttachmentBAL
                 End If
             End If
         Catch Ex As Exception
-            Dim text As String = String.Format("Ocurrió el siguiente error: {0}, intente nuevamente", Ex.Message)
-            Console.WriteLine(text)
-            Throw New Exception(text)
+            Dim ErrorMessage As String = String.Format("Ocurrió el siguiente error: {0}, intente nuevamente", Ex.Message)
+            Console.WriteLine(ErrorMessage)
+            Throw New Exception(ErrorMessage)
         End Try
         Return Result
     End Function
