@@ -52,13 +52,10 @@ Namespace eBOOK.BusinessLayer
         Public Function Save(ByVal BookInfo As CLS_BookInfo) As Integer
             Try
                 If Not BookInfo Is Nothing Then
-                    Dim BookUdp As CLS_BookInfo = BookInfo
-                    Dim BookId As Integer = 0
-                    If BookUdp.Id = 0 Then
-                        BookId = _Data.Insert(BookInfo)
-                        BookUdp.Id = BookId
+                    If BookInfo.Id = 0 Then
+                        BookInfo.Id = _Data.Insert(BookInfo)
                     Else
-                        BookId = _Data.Update(BookInfo)
+                        _Data.Update(BookInfo)
                     End If
                     Return BookInfo.Id
                 Else
@@ -77,17 +74,17 @@ Namespace eBOOK.BusinessLayer
 
         Public Function GetRelatedFileName(ByVal BookId As Integer) As String
             Try
-                Dim FilDat As New CLS_FileAttach With {.ConnectionString = Me.ConnectionString}
-                Dim FilAdd As New CLS_FileAttachInfo
-                FilAdd.ProgramSec = "CLS_Book"
-                FilAdd.IdSec = BookId
+                Dim Attachments As New CLS_FileAttach With {.ConnectionString = Me.ConnectionString}
+                Dim Filter As New CLS_FileAttachInfo
+                Filter.ProgramSec = "CLS_Book"
+                Filter.IdSec = BookId
                 ' Attachments are keyed by the owner name "CLS_Book" plus the book id. Only the
                 ' first match is used, and its path is stripped: "C:\docs\a.pdf" gives "a.pdf". No
                 ' attachment gives an empty string.
-                Dim FilLst = FilDat.SimpleHelpFindBy(FilAdd)
-                If Not FilLst Is Nothing Then
-                    If FilLst.Count > 0 Then
-                        Return IO.Path.GetFileName(FilLst(0).FileName)
+                Dim Files = Attachments.SimpleHelpFindBy(Filter)
+                If Not Files Is Nothing Then
+                    If Files.Count > 0 Then
+                        Return IO.Path.GetFileName(Files(0).FileName)
                     End If
                 End If
                 Return String.Empty
@@ -124,17 +121,16 @@ Namespace eBOOK.BusinessLayer
                 If Not BookInfo Is Nothing Then
                     ' The book must already be saved, because its Id names the default tables.
                     If BookInfo.Id > 0 Then
-                        Dim MyBookUdp = BookInfo
                         ' Explicit table names win. Otherwise Id 42 gives "BookData_Enc_42" and
                         ' "BookData_Det_42".
-                        Dim MaestraTableName As String = IIf(Not String.IsNullOrEmpty(MyBookUdp.HeaderTableName), MyBookUdp.HeaderTableName, String.Format("BookData_Enc_{0}", MyBookUdp.Id))
-                        Dim DetailTableName As String = IIf(Not String.IsNullOrEmpty(MyBookUdp.DetailTableName), MyBookUdp.DetailTableName, String.Format("BookData_Det_{0}", MyBookUdp.Id))
+                        Dim MaestraTableName As String = IIf(Not String.IsNullOrEmpty(BookInfo.HeaderTableName), BookInfo.HeaderTableName, String.Format("BookData_Enc_{0}", BookInfo.Id))
+                        Dim DetailTableName As String = IIf(Not String.IsNullOrEmpty(BookInfo.DetailTableName), BookInfo.DetailTableName, String.Format("BookData_Det_{0}", BookInfo.Id))
                         Dim Data As New CLS_MAESTRA With {.ConnectionString = Me._ConnectionString}
-                        Dim InfoReturn = Data.CreateTabEnc(MaestraTableName, MyBookUdp.TemplateId)
+                        Dim InfoReturn = Data.CreateTabEnc(MaestraTableName, BookInfo.TemplateId)
                         ' A negative result means failure. The detail table is only attempted
                         ' after the master table succeeds, and the detail result is returned.
                         If InfoReturn >= 0 Then
-                            InfoReturn = Data.CreateTabDet(DetailTableName, MyBookUdp.TemplateId)
+                            InfoReturn = Data.CreateTabDet(DetailTableName, BookInfo.TemplateId)
                             If InfoReturn < 0 Then Throw New Exception("La tabla Detalle del Libro no pudo ser creada")
                         Else
                             Throw New Exception("La tabla Maestra del Libro no pudo ser creada")
@@ -175,15 +171,15 @@ Namespace eBOOK.BusinessLayer
         Public Function GetBookName(ByVal BookId As Integer) As String
             Dim BookName As String = String.Empty
             Try
-                Dim BookUdp As New CLS_BookInfo
-                Dim LstBook As List(Of CLS_BookInfo)
-                BookUdp.Id = BookId
-                LstBook = _Data.SimpleHelp_FindBy(BookUdp)
-                If Not LstBook Is Nothing Then
+                Dim Filter As New CLS_BookInfo
+                Dim Books As List(Of CLS_BookInfo)
+                Filter.Id = BookId
+                Books = _Data.SimpleHelp_FindBy(Filter)
+                If Not Books Is Nothing Then
                     ' Returns an empty name when nothing matches or the first match has no
                     ' positive Id.
-                    If LstBook.Count > 0 AndAlso LstBook(0).Id > 0 Then
-                        BookName = LstBook(0).Name
+                    If Books.Count > 0 AndAlso Books(0).Id > 0 Then
+                        BookName = Books(0).Name
                     End If
                 End If
             Catch ex As Exception
@@ -328,8 +324,8 @@ Namespace eBOOK.BusinessLayer
                             ' This save goes through a new instance on this instance's
                             ' ConnectionString. Its failures are swallowed so verification still
                             ' continues.
-                            Dim BLog As New CLS_Book With {.ConnectionString = _ConnectionString}
-                            BLog.Save(PreSavedBook)
+                            Dim Books As New CLS_Book With {.ConnectionString = _ConnectionString}
+                            Books.Save(PreSavedBook)
                         Catch ex As Exception
                             'Silent Point
                         End Try
@@ -371,9 +367,7 @@ Namespace eBOOK.BusinessLayer
                     ' default table names. Helps are matched by name last.
                     With BookStruct.Book
                         .TemplateId = TemplateId
-                        ' Save returns an Integer that is held as a String here and converted back
-                        ' to Integer on return.
-                        Dim ReturnId As String = Me.Save(BookStruct.Book)
+                        Dim ReturnId As Integer = Me.Save(BookStruct.Book)
                         ''Creamos las Tablas del Libro
                         Me.CreateNormalBookTables(BookStruct.Book)
                         ''Agregamos Funciones Helps Predefinidas

@@ -27,13 +27,11 @@ Public Class CLS_FileAttach
     ''' </summary>
     Public Function GetFileAttach(ProgramSec As String, IdSec As Integer, IncludeFileData As Boolean, LastRecord As Boolean) As EntityObjects.CLS_FileAttachInfo
         Dim sql As String = "SELECT TOP 1 " & SelectList(IncludeFileData) & " FROM FileAttach WHERE ProgramSec = @ProgramSec AND IdSec = @IdSec ORDER BY Id" & If(LastRecord, " DESC", "")
-        Dim list = Query(sql, IncludeFileData, CLS_SqlData.Param("@ProgramSec", ProgramSec), CLS_SqlData.Param("@IdSec", IdSec))
-        Return list.FirstOrDefault()
+        Return Query(sql, IncludeFileData, CLS_SqlData.Param("@ProgramSec", ProgramSec), CLS_SqlData.Param("@IdSec", IdSec)).FirstOrDefault()
     End Function
 
     Public Function GetFileAttach(Id As Integer, IncludeFileData As Boolean) As EntityObjects.CLS_FileAttachInfo
-        Dim list = Query("SELECT " & SelectList(IncludeFileData) & " FROM FileAttach WHERE Id = @Id", IncludeFileData, CLS_SqlData.Param("@Id", Id))
-        Return list.FirstOrDefault()
+        Return Query("SELECT " & SelectList(IncludeFileData) & " FROM FileAttach WHERE Id = @Id", IncludeFileData, CLS_SqlData.Param("@Id", Id)).FirstOrDefault()
     End Function
 
     Public Function GetFileData(Id As Integer) As Byte()
@@ -63,7 +61,7 @@ Public Class CLS_FileAttach
                             "ContentType = @ContentType, ProgramSec = @ProgramSec, IdSec = @IdSec WHERE Id = @Id"
         Dim parameters = InfoParameters(Info).ToList()
         parameters.Add(CLS_SqlData.Param("@Id", Info.Id))
-        Return CInt(CLS_SqlData.ExecuteNonQuery(ConnectionString, sql, parameters.ToArray()))
+        Return CLS_SqlData.ExecuteNonQuery(ConnectionString, sql, parameters.ToArray())
     End Function
 
     Public Sub Delete(Id As Integer)
@@ -108,8 +106,8 @@ Public Class CLS_FileAttach
     ''' Replaces the bytes of one Crystal template; returns the rows changed.
     ''' </summary>
     Public Function UpdatedbEf_TempCrystal(idEf_TemCrystal As Integer, filedata() As Byte) As Integer
-        Return CInt(CLS_SqlData.ExecuteNonQuery(ConnectionString, "UPDATE dbEf_TempCrystal SET FileData = @FileData WHERE idEf_TemCrystal = @idEf_TemCrystal",
-                            BytesParameter(filedata), CLS_SqlData.Param("@idEf_TemCrystal", idEf_TemCrystal)))
+        Return CLS_SqlData.ExecuteNonQuery(ConnectionString, "UPDATE dbEf_TempCrystal SET FileData = @FileData WHERE idEf_TemCrystal = @idEf_TemCrystal",
+                            BytesParameter(filedata), CLS_SqlData.Param("@idEf_TemCrystal", idEf_TemCrystal))
     End Function
 
     Private Shared Function SelectList(IncludeFileData As Boolean) As String
