@@ -397,10 +397,6 @@ Namespace Estuder.EntityObjects
             End Set
         End Property
 
-        ''' <summary>
-        ''' This _LastProductionProjectId field backs LastProductionProjectId, not Id. Id uses _configurationId, so do
-        ''' not swap the two when editing.
-        ''' </summary>
         Dim _LastProductionProjectId As Integer
         Public Property LastProductionProjectId() As Integer
             Get
