@@ -329,8 +329,7 @@ Public Class ciudadano
     Private tipoCedulaField As String
     
     ''' <summary>
-    ''' Last of the backing fields. The 135 fields map one to one onto properties with Order 0
-    ''' through 134.
+    ''' The 135 backing fields map one to one onto properties with Order 0 through 134.
     ''' </summary>
     Private tomoField As String
     
