@@ -129,9 +129,7 @@ Public Class CLS_FileAttach
     End Function
 
     Private Function ScalarBytes(Sql As String, ParamArray Parameters As SqlParameter()) As Byte()
-        Dim value As Object = CLS_SqlData.ExecuteScalar(ConnectionString, Sql, Parameters)
-        If value Is Nothing Then Return Nothing
-        Return DirectCast(value, Byte())
+        Return DirectCast(CLS_SqlData.ExecuteScalar(ConnectionString, Sql, Parameters), Byte())
     End Function
 
     Private Function Query(Sql As String, IncludeFileData As Boolean, ParamArray Parameters As SqlParameter()) As List(Of EntityObjects.CLS_FileAttachInfo)

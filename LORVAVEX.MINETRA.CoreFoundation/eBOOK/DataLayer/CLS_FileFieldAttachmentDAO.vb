@@ -28,9 +28,7 @@ Public Class CLS_FileFieldAttachmentDAO
     ''' The stored bytes for the key, or Nothing when there is none.
     ''' </summary>
     Public Function GetFileData(BookId As Integer, SectionType As String, RowId As Integer, FieldName As String) As Byte()
-        Dim value As Object = CLS_SqlData.ExecuteScalar(ConnectionString, "SELECT FileData FROM FileFieldAttachment" & KeyFilter, KeyParameters(BookId, SectionType, RowId, FieldName))
-        If value Is Nothing Then Return Nothing
-        Return DirectCast(value, Byte())
+        Return DirectCast(CLS_SqlData.ExecuteScalar(ConnectionString, "SELECT FileData FROM FileFieldAttachment" & KeyFilter, KeyParameters(BookId, SectionType, RowId, FieldName)), Byte())
     End Function
 
     ''' <summary>
